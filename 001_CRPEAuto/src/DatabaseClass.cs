@@ -1,0 +1,21 @@
+namespace CRPEAuto
+{
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// COM class for a report's database. It exposes only driver conversion and verification here.
+    /// </summary>
+    [ClassInterface((short) 0), ComImport, TypeLibType((short) 2), Guid("66589940-8F68-11D0-AA69-00A0C9274B91")]
+    public class DatabaseClass : ICRDatabase, Database
+    {
+        /// <summary>
+        /// ToDllName names the target driver library. DoConvert is passed as a boolean flag.
+        /// </summary>
+        [DispId(7), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig]
+        public virtual extern void ConvertDatabaseDriver([MarshalAs(UnmanagedType.BStr)] string ToDllName, bool DoConvert);
+        [DispId(8), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig]
+        public virtual extern void Verify();
+    }
+}

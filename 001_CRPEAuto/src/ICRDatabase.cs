@@ -1,0 +1,27 @@
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+namespace CRPEAuto
+{
+	/// <summary>
+	/// Dispatch-only interface; members are reached by DispId, so those numbers must match the type
+	/// library.
+	/// </summary>
+	[ComImport]
+	[InterfaceType(2)]
+	[TypeLibType(4112)]
+	[Guid("66589941-8F68-11D0-AA69-00A0C9274B91")]
+	public interface ICRDatabase
+	{
+		/// <summary>
+		/// DoConvert is passed as a plain bool alongside the target driver name.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+		[DispId(7)]
+		void ConvertDatabaseDriver([MarshalAs(UnmanagedType.BStr)] string ToDllName, bool DoConvert);
+
+		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+		[DispId(8)]
+		void Verify();
+	}
+}

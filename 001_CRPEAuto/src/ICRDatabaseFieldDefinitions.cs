@@ -1,0 +1,24 @@
+using System.Collections;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+namespace CRPEAuto
+{
+	/// <summary>
+	/// Dispatch-only collection exposing only enumeration; it has no Add or Delete here.
+	/// </summary>
+	[ComImport]
+	[InterfaceType(2)]
+	[TypeLibType(4112)]
+	[Guid("66589C51-8F68-11D0-AA69-00A0C9274B91")]
+	public interface ICRDatabaseFieldDefinitions : System.Collections.IEnumerable
+	{
+		/// <summary>
+		/// DispId -4 marks the COM enumerator; the marshaler adapts IEnumVARIANT to IEnumerator.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+		[DispId(-4)]
+		new IEnumerator GetEnumerator();
+	}
+}

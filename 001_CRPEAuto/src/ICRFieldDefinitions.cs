@@ -1,0 +1,36 @@
+using System.Collections;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+namespace CRPEAuto
+{
+	/// <summary>
+	/// Dispatch-only collection of field definitions, late-bound by DispId.
+	/// </summary>
+	[ComImport]
+	[InterfaceType(2)]
+	[TypeLibType(4112)]
+	[Guid("66589BA1-8F68-11D0-AA69-00A0C9274B91")]
+	public interface ICRFieldDefinitions : System.Collections.IEnumerable
+	{
+		/// <summary>
+		/// Field goes across as a VARIANT and the added definition comes back as IDispatch.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+		[return: MarshalAs(UnmanagedType.IDispatch)]
+		[DispId(5)]
+		object Add([MarshalAs(UnmanagedType.Struct)] object Field);
+
+		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+		[DispId(6)]
+		void Delete(int Index);
+
+		/// <summary>
+		/// DispId -4 is the COM enumerator; the marshaler converts it to IEnumerator.
+		/// </summary>
+		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+		[DispId(-4)]
+		new IEnumerator GetEnumerator();
+	}
+}
