@@ -1,0 +1,3 @@
+Public Class ClaseEncriptar
+
+End Class
