@@ -178,7 +178,7 @@ Public Class FrmInicial
     End Sub
 
     Private Sub SolicitarPremioPorIncorporacionesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SolicitarPremioPorIncorporacionesToolStripMenuItem.Click
-        Dim f As New FrmPremioIncorporaNew
+        Dim f As New FrmPremioIncorpora
 
         f.ShowDialog()
         f = Nothing
