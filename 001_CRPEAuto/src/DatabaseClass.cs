@@ -17,5 +17,7 @@ namespace CRPEAuto
         public virtual extern void ConvertDatabaseDriver([MarshalAs(UnmanagedType.BStr)] string ToDllName, bool DoConvert);
         [DispId(8), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig]
         public virtual extern void Verify();
+        [DispId(5)]
+        public virtual extern DatabaseTables Tables { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig] get; }
     }
 }

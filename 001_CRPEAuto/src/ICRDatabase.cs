@@ -23,5 +23,11 @@ namespace CRPEAuto
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		[DispId(8)]
 		void Verify();
+
+		/// <summary>
+		/// The report's tables, read by the program; its DispId is ours, not taken from the engine's type library.
+		/// </summary>
+		[DispId(5)]
+		DatabaseTables Tables { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; }
 	}
 }

@@ -36,5 +36,11 @@ namespace CRPEAuto
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();
+
+		/// <summary>
+		/// Default member (DispId 0): the table at a 1-based position.
+		/// </summary>
+		[DispId(0)]
+		DatabaseTable this[int Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; }
 	}
 }

@@ -15,5 +15,9 @@ namespace CRPEAuto{
 		public virtual extern void SetCurrentValue([In, MarshalAs(UnmanagedType.Struct)] object CurrentValue, [Optional, In, MarshalAs(UnmanagedType.Struct)] object ValueType);
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(17)]
 		public virtual extern void SetDefaultValue([In, MarshalAs(UnmanagedType.Struct)] object DefaultValue, [Optional, In, MarshalAs(UnmanagedType.Struct)] object ValueType);
+		[DispId(5)]
+		public virtual extern string Name { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+		[DispId(9)]
+		public virtual extern CRFieldValueType ValueType { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
 	}
 }

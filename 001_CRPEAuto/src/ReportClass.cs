@@ -47,5 +47,17 @@ namespace CRPEAuto{
 		public virtual extern void Save([In, MarshalAs(UnmanagedType.BStr)] string ReportFileName);
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(42)]
 		public virtual extern void ReadRecords();
+		[DispId(5)]
+		public virtual extern Database Database { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+		[DispId(14)]
+		public virtual extern ParameterFieldDefinitions ParameterFields { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+		[DispId(27)]
+		public virtual extern PageSetup PageSetup { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+		[DispId(28)]
+		public virtual extern PrintWindowOptions PrintWindowOptions { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+		public virtual extern event _DReportEvents_StartEventHandler Start;
+		public virtual extern event _DReportEvents_StopEventHandler Stop;
+		public virtual extern event _DReportEvents_ReadingRecordsEventHandler ReadingRecords;
+		public virtual extern event _DReportEvents_FieldMappingEventHandler FieldMapping;
 	}
 }
