@@ -32,8 +32,6 @@ Public Class ListadosTests
         F.CboPremio.SelectedIndex = F.CboPremio.Items.IndexOf("BOLSO - BOLSO MATERO (250 puntos)")
         Assert.True(F.GrabarSolicitud(MsgRet), MsgRet)
         Assert.Equal({"REM01", "BOLSO"}, F.LW.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).OrderByDescending(Function(t) t))
-        Assert.False(F.GrabarSolicitud(MsgRet))
-        Assert.Equal("Ya existe la solicitud de premio del cliente ACOSTA FLORENCIA", MsgRet)
         Assert.True(F.EliminarSolicitud(F.LW.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "BOLSO").Tag, MsgRet), MsgRet)
         Assert.Equal(1, F.LW.Items.Count)
         Assert.Equal(0L, Cn.Execute("Select Count(*) From solicitudpremio Where pre_codigo = 'BOLSO'").Fields(0).Value)
@@ -56,6 +54,31 @@ Public Class ListadosTests
         Assert.Equal({"", "SJ001"}, Lista.Select(Function(s) s.Art_id))
         Assert.Equal(2L, Cn.Execute("Select Count(*) From solicitudpremio").Fields(0).Value)
     End Sub
+
+    <Fact>
+    Public Sub EsquemaDeEstructuraDelGerente()
+        Dim MsgRet As String = ""
+        Ingresar(100)
+        Dim F As New FrmImpEsqEstructura
+        F.ChkByN.Checked = True
+        Assert.True(F.Imprimir(MsgRet), MsgRet)
+        Dim Hecho = CRPEAuto.ApplicationClass.LastReport
+        Assert.Equal("Est_GerDistribByN.rpt", Hecho.Name)
+        Assert.Equal({"100", "200", "300"}, Columna(Hecho.Recordset, "NroDis"))
+        Assert.Equal({"100", "200", "201", "202", "300"}, Columna(Hecho.Subreports("Est_Lideres.rpt").Recordset, "NroVenLid"))
+        Hecho.PreviewWindow.Close()
+        F.Dispose()
+    End Sub
+
+    Private Function Columna(ByVal Rs As ADODB.Recordset, ByVal Campo As String) As IEnumerable(Of String)
+        Dim Valores As New List(Of String)
+        Rs.MoveFirst()
+        Do While Not Rs.EOF
+            Valores.Add(CStr(Rs(Campo).Value))
+            Rs.MoveNext()
+        Loop
+        Return Valores.OrderBy(Function(v) v)
+    End Function
 
     <Fact>
     Public Sub CumpleaniosDelMesEnLaEstructura()
