@@ -136,9 +136,12 @@ Public Class PedidosTests
         Ingresar(200)
         Dim F As New FrmImpPedidos
         Assert.True(F.Imprimir(MsgRet), MsgRet)
-        Dim Rs As ADODB.Recordset = UltimoRs
-        Assert.Equal(1, Rs.RecordCount)
-        Assert.Equal({"1", "ACOSTA FLORENCIA", "PEREZ DIANA"}, {CStr(Rs("pd_id").Value), Rs("Cliente").Value, Rs("Lider").Value})
+        Dim Hecho = CRPEAuto.ApplicationClass.LastReport
+        Hecho.PreviewWindow.Close()
+        Assert.Equal("ListaPedidos.rpt", Hecho.Name)
+        Assert.Equal(1, Hecho.Recordset.RecordCount)
+        Hecho.Recordset.MoveFirst()
+        Assert.Equal({"1", "ACOSTA FLORENCIA", "PEREZ DIANA"}, {CStr(Hecho.Recordset("pd_id").Value), Hecho.Recordset("Cliente").Value, Hecho.Recordset("Lider").Value})
         F.Dispose()
     End Sub
 
