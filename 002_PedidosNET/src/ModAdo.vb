@@ -717,4 +717,21 @@ Public Function ExisteCampo(ByVal Mcn As ADODB.Connection, ByVal Tabla As String
 End Function
 
 
+''' <summary>
+''' Command with its values bound in order to the ? marks.
+''' </summary>
+Public Function Comando(ByVal Mcn As ADODB.Connection, ByVal Sql As String, ByVal ParamArray Valores() As Object) As ADODB.Command
+    Dim Cmd As New ADODB.Command
+    Cmd.ActiveConnection = Mcn
+    Cmd.CommandText = Sql
+    For Each V In Valores
+        If V Is Nothing OrElse TypeOf V Is String Then
+            Cmd.Parameters.Append(Cmd.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(V)), If(V, "")))
+        Else
+            Cmd.Parameters.Append(Cmd.CreateParameter("", If(TypeOf V Is Decimal Or TypeOf V Is Double, ADODB.DataTypeEnum.adDouble, ADODB.DataTypeEnum.adBigInt), ADODB.ParameterDirectionEnum.adParamInput, , V))
+        End If
+    Next
+    Return Cmd
+End Function
+
 End Module

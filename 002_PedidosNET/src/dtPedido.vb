@@ -5,23 +5,6 @@ Public Class dtPedido
         "CONCAT(c.Vnd_Ape,' ',c.Vnd_Nom) As Cliente,t.Tp_Desc As TipoPedido From pedido p Left Join grupopedido g On g.pd_id = p.pd_id " &
         "Left Join clientes c On c.Vnd_NroVen = p.vnd_nroven Left Join tipopedido t On t.Tp_id = p.tp_id "
 
-    ''' <summary>
-    ''' Command with its values bound in order to the ? marks.
-    ''' </summary>
-    Private Function Comando(ByVal Mcn As ADODB.Connection, ByVal Sql As String, ByVal ParamArray Valores() As Object) As ADODB.Command
-        Dim Cmd As New ADODB.Command
-        Cmd.ActiveConnection = Mcn
-        Cmd.CommandText = Sql
-        For Each V In Valores
-            If V Is Nothing OrElse TypeOf V Is String Then
-                Cmd.Parameters.Append(Cmd.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(V)), If(V, "")))
-            Else
-                Cmd.Parameters.Append(Cmd.CreateParameter("", If(TypeOf V Is Decimal Or TypeOf V Is Double, ADODB.DataTypeEnum.adDouble, ADODB.DataTypeEnum.adBigInt), ADODB.ParameterDirectionEnum.adParamInput, , V))
-            End If
-        Next
-        Return Cmd
-    End Function
-
     Private Function Abrir(ByVal Mcn As ADODB.Connection, ByVal Sql As String, ByVal ParamArray Valores() As Object) As ADODB.Recordset
         Dim R As New ADODB.Recordset
         R.CursorLocation = ADODB.CursorLocationEnum.adUseClient

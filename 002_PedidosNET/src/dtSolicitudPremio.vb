@@ -7,23 +7,6 @@ Public Class dtSolicitudPremio
     Private ReadOnly CamposNivel() As String = {"", "NroVenGer", "NroVenDis", "NroVenLid"}
 
     ''' <summary>
-    ''' A Command over Sql whose `?` marks take Valores in order (strings as adVarChar, the rest as adInteger).
-    ''' </summary>
-    Private Function Comando(ByVal Mcn As ADODB.Connection, ByVal Sql As String, ByVal ParamArray Valores() As Object) As ADODB.Command
-        Dim Cmd As New ADODB.Command
-        Cmd.ActiveConnection = Mcn
-        Cmd.CommandText = Sql
-        For Each V As Object In Valores
-            If TypeOf V Is String Then
-                Cmd.Parameters.Append(Cmd.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(V)), V))
-            Else
-                Cmd.Parameters.Append(Cmd.CreateParameter("", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , V))
-            End If
-        Next
-        Return Cmd
-    End Function
-
-    ''' <summary>
     ''' Opens the rows of Sql and adds one SolicitudPremio per row to Lista.
     ''' </summary>
     Private Function CargarLista(ByVal Cmd As ADODB.Command, ByRef Lista As List(Of SolicitudPremio), ByRef MsgRet As String) As Boolean
