@@ -84,7 +84,7 @@ Public Class dtCliente
             Return False
         End Try
     End Function
-    Public Function ExisteClienteDocumento(ByVal Mcn As ADODB.Connection, ByVal Vnd_NroVen As Long, ByRef TipoDoc As String, ByRef NroDoc As String, ByRef MsgRet As String, Optional ByVal NomCli As String = "") As Boolean
+    Public Function ExisteClienteDocumento(ByVal Mcn As ADODB.Connection, ByVal Vnd_NroVen As Long, ByRef TipoDoc As String, ByRef NroDoc As String, ByRef MsgRet As String, Optional ByRef NomCli As String = "") As Boolean
         Dim Sql As String = ""
         Dim rs As New ADODB.Recordset
         Dim Existe As Boolean = False
@@ -451,7 +451,7 @@ Public Class dtCliente
         Dim Mov As MovCliente = Nothing
         Try
             Call EstructuraCliente(NroVen, NroVenGer, NroVenDis, NroVenLid, Nuevo_NroVenLid)
-            Call GetValoresDocumentoCliente(Mcn, NroVen, TipoDoc, NroDoc, "")
+            Call GetValoresDocumentoCliente(Mcn, NroVenDis, TipoDoc, NroDoc, "")
             Mcn.BeginTrans()
             TransActiva = True
             'Cambiar el nrovenlid y cambiar el Nv_id = 4
@@ -845,7 +845,7 @@ Public Class dtCliente
                 Sql &= " Left Join Localidad l On c.prv_id = l.prv_id and c.loc_id = l.loc_id "
                 Sql &= vbCrLf
                 If NroCli = 0 Then
-                    If ApeNom <> "" Then Sql &= " Where concat(c.Vnd_Ape , ' ' , c.Vnd_Nom) like '" & EscaparSql(ApeNom) & "%'"
+                    Sql &= " Where concat(c.Vnd_Ape , ' ' , c.Vnd_Nom) like '" & EscaparSql(ApeNom) & "%'"
                 Else
                     If NroCli < 1000000 Then
                         Sql &= " Where c.vnd_Nroven = " & NroCli
