@@ -25,7 +25,8 @@ fi
 if ! alive; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
   [ -d /var/lib/mysql/mysql ] || mariadb-install-db --user=mysql >/dev/null
-  setsid mysqld_safe </dev/null >/dev/null 2>&1 &
+  # The server must not keep a caller's open files (such as a lock) past this script.
+  (for fd in /proc/$BASHPID/fd/*; do n=${fd##*/}; [ "$n" -gt 2 ] && eval "exec $n>&-"; done; exec setsid mysqld_safe) </dev/null >/dev/null 2>&1 &
   for i in $(seq 60); do alive && break; sleep 1; done
   alive || { echo "MariaDB did not start" >&2; exit 1; }
 fi
