@@ -35,6 +35,6 @@ Public Class FrmExportar
     End Sub
 
     Private Sub BtnCerrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnCerrar.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

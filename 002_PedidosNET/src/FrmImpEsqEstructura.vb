@@ -13,7 +13,9 @@ Public Class FrmImpEsqEstructura
         Dim Lista As New List(Of ClienteLst)
         Dim Msg As String = ""
         CboDistrib.Items.Clear()
-        CboDistrib.Items.Add(New ClienteLst With {.Cliente = "(Todas)"})
+        Dim Todas As New ClienteLst
+        Todas.Cliente = "(Todas)"
+        CboDistrib.Items.Add(Todas)
         If CliActual.Nv_id = 1 Then
             If Not New lgCliente().GetListaDistribuidores(Lista, Msg) Then MsgBox(Msg, MsgBoxStyle.Information, "Esquema de estructura")
             CboDistrib.Items.AddRange(Lista.ToArray)

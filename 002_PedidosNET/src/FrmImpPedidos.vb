@@ -16,7 +16,9 @@ Public Class FrmImpPedidos
     Private Sub CargarCombo(ByVal Cbo As ComboBox, ByVal Lista As List(Of ClienteLst))
         Cbo.DisplayMember = "Cliente"
         Cbo.Items.Clear()
-        Cbo.Items.Add(New ClienteLst With {.Cliente = "(Todos)"})
+        Dim Todos As New ClienteLst
+        Todos.Cliente = "(Todos)"
+        Cbo.Items.Add(Todos)
         Cbo.Items.AddRange(Lista.ToArray)
         Cbo.SelectedIndex = 0
     End Sub

@@ -82,7 +82,7 @@ Public Class FrmLstClientes
     End Sub
 
     Private Sub btnCerrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCerrar.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 

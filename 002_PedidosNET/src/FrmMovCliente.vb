@@ -447,7 +447,7 @@ Public Class FrmMovCliente
     End Sub
 
     Private Sub BtnCerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCerrar.Click
-        MyBase.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub TxNro_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxNro.KeyPress

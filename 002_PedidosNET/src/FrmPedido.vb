@@ -53,12 +53,17 @@ Public Class FrmPedido
         End If
         If Not New lgArticulo().GetArticuloPorID(Trim(Art_id), Art, MsgRet) Then Return False
         Call New lgPedido().GetTipoPedidoPorID(Art.Tp_id, Tp, MsgRet)
-        Dim Item As ListViewItem = LW.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = Art.Art_id)
+        Dim Item As ListViewItem = Nothing
+        For Each I As ListViewItem In LW.Items
+            If Item Is Nothing AndAlso I.Text = Art.Art_id Then Item = I
+        Next
         If Item Is Nothing Then
             Item = LW.Items.Add(Art.Art_id)
             Item.SubItems.AddRange({"", "", "", "", ""})
         End If
-        Item.Tag = New ItemPedido(0, Art.Art_id, Cant, 0, Cant * Art.Art_Precio, Art.Art_Precio, "") With {.Tp_id = Art.Tp_id}
+        Dim It As New ItemPedido(0, Art.Art_id, Cant, 0, Cant * Art.Art_Precio, Art.Art_Precio, "")
+        It.Tp_id = Art.Tp_id
+        Item.Tag = It
         Item.SubItems(1).Text = Art.Art_Desc
         Item.SubItems(2).Text = Tp.Tp_Desc
         Item.SubItems(3).Text = Cant
@@ -106,12 +111,21 @@ Public Class FrmPedido
     ''' One order per order type among the items (an edited group keeps its orders), saved as a group.
     ''' </summary>
     Friend Function Grabar(ByRef MsgRet As String) As Boolean
-        Dim Items As List(Of ItemPedido) = LW.Items.Cast(Of ListViewItem).Select(Function(i) CType(i.Tag, ItemPedido)).ToList
+        Dim Items As New List(Of ItemPedido)
+        Dim Tipos As New List(Of Integer)
         Dim Pedidos As New List(Of Pedido)
         Dim Fecha As String = FechaServer()
         Dim Premio As Genericos = CboPremio.SelectedItem
-        For Each Tp In Items.Select(Function(i) i.Tp_id).Distinct
-            Dim P As Pedido = Originales.Find(Function(x) x.Tp_id = Tp)
+        For Each I As ListViewItem In LW.Items
+            Dim It As ItemPedido = I.Tag
+            Items.Add(It)
+            If Not Tipos.Contains(It.Tp_id) Then Tipos.Add(It.Tp_id)
+        Next
+        For Each Tp As Integer In Tipos
+            Dim P As Pedido = Nothing
+            For Each O As Pedido In Originales
+                If P Is Nothing AndAlso O.Tp_id = Tp Then P = O
+            Next
             If P Is Nothing Then P = New Pedido(Pd_id:=0, Tp_id:=Tp, Vnd_NroVen:=Cli.Vnd_NroVen, TipoDoc:=Cli.TipoDoc, NroDoc:=Cli.NroDoc, Pd_Fecha:=Fecha,
                 Pd_CanArt:=0, Pd_PorcDes:=0, Pd_Obs:="", NroVenGer:=Cli.NroVenGer, NroVenDis:=Cli.NroVenDis, NroVenLid:=Cli.NroVenLid, Nv_id:=Cli.Nv_id,
                 Emp_id:=0, NroVenProp:=CliActual.Vnd_NroVen, Emp_id_Prop:=0, Art_id50:="", Art_id50Op:="", NumPer:=NumPerActual)
@@ -119,7 +133,8 @@ Public Class FrmPedido
             If Tp = 4 Then
                 P.Art_id50 = Trim(Tx50.Text)
                 P.Art_id50Op = Trim(Tx50Op.Text)
-                P.Pre_Codigo = If(Premio Is Nothing OrElse Premio.Codigo = 0, "", GetCodigoPremioDesdeID(Premio.Codigo))
+                P.Pre_Codigo = ""
+                If Not Premio Is Nothing AndAlso Premio.Codigo <> 0 Then P.Pre_Codigo = GetCodigoPremioDesdeID(Premio.Codigo)
             End If
             Pedidos.Add(P)
         Next

@@ -159,7 +159,7 @@ Public Class FrmPremioIncorpora
     End Sub
 
     Private Sub BtnCerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCerrar.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub BtnGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGrabar.Click

@@ -79,6 +79,6 @@ Public Class FrmSolicitudes
     End Sub
 
     Private Sub BtnCerrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnCerrar.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

@@ -103,7 +103,9 @@ Public Class dtPedido
         Try
             Dim R As ADODB.Recordset = Abrir(Mcn, "Select it.*,COALESCE(a.Tp_id,0) As Tp_id From item_pedido it Left Join articulo a On a.Art_id = it.art_id Where it.pd_id = ? Order By it.it_id", Pd_id)
             Do While Not R.EOF
-                Lista.Add(New ItemPedido(R("pd_id").Value, R("art_id").Value, R("pd_cant").Value, R("pd_ent").Value, CDec(R("pd_cant").Value * R("art_precio").Value), CDec(R("art_precio").Value), R("pd_extra").Value) With {.Tp_id = R("Tp_id").Value})
+                Dim It As New ItemPedido(R("pd_id").Value, R("art_id").Value, R("pd_cant").Value, R("pd_ent").Value, CDec(R("pd_cant").Value * R("art_precio").Value), CDec(R("art_precio").Value), R("pd_extra").Value)
+                It.Tp_id = R("Tp_id").Value
+                Lista.Add(It)
                 R.MoveNext()
             Loop
             R.Close()
@@ -204,7 +206,10 @@ Public Class dtPedido
             ElseIf Not BorrarPedido(Mcn, _Pedido.Pd_id, MsgRet) Then
                 Return False
             End If
-            _Pedido.Pd_CanArt = _Items.Sum(Function(i) i.Pd_Cant)
+            _Pedido.Pd_CanArt = 0
+            For Each It In _Items
+                _Pedido.Pd_CanArt += It.Pd_Cant
+            Next
             With _Pedido
                 Comando(Mcn, "Insert Into pedido (pd_id,tp_id,vnd_nroven,tipodoc,nrodoc,pd_fecha,pd_canart,pd_porcdesc,pd_obs,nrovenger,nrovendis,nrovenlid," &
                         "nv_id,emp_id,nrovenprop,emp_id_prop,codund50,codund50op,numper,nropaq,pd_volcado,pre_codigo) Values (?,?,?,?,?,STR_TO_DATE(?,'%d/%m/%Y'),?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
