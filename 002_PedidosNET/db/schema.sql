@@ -1,5 +1,5 @@
 -- PedidosNET schema for MariaDB (lower_case_table_names=1). Load into an empty ped_demo.
--- Money columns are DOUBLE: ModEntidades maps DECIMAL (adNumeric) through CInt.
+-- Money columns are DOUBLE.
 
 CREATE TABLE nivel_vendedor (
   Nv_id INT NOT NULL PRIMARY KEY,

@@ -46,11 +46,6 @@ Public Class FrmInicial
         ' End stops the program at once, so Shown never runs if Main fails.
         If Not ModAdo.Main() Then End
 
-        ' Levels 3 and above lose customer movements. The click handler repeats this check.
-        If ModAdo.CliActual.Nv_id >= 3 Then
-            MovimientoDeClientesToolStripMenuItem.Visible = False
-        End If
-
     End Sub
 
     Private Sub FrmInicial_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
@@ -66,9 +61,9 @@ Public Class FrmInicial
 
             MostrarImagen()
 
-            ' When this returns True the campaign is treated as closed: the notice is shown, the
-            ' connection is closed and the program ends before the login dialog appears.
-            If GetCargaHabilitada() Then
+            ' When loading is not enabled the campaign is treated as closed: the notice is shown,
+            ' the connection is closed and the program ends before the login dialog appears.
+            If Not GetCargaHabilitada() Then
                 Txt = "NORTESOL ha cerrado la campaña actual"
                 Txt = Txt & vbCrLf
                 Txt = Txt & "En breve los datos de la nube serán actualizados con todas las novedades y cambios "
@@ -92,6 +87,11 @@ Public Class FrmInicial
 
             ' Runs only after a successful login, so the status bar shows the user who logged in.
             MostrarDatosCliente()
+
+            ' Levels 3 and above lose customer movements. The click handler repeats this check.
+            If ModAdo.CliActual.Nv_id >= 3 Then
+                MovimientoDeClientesToolStripMenuItem.Visible = False
+            End If
 
         End If
     End Sub

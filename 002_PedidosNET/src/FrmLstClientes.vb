@@ -54,6 +54,7 @@ Public Class FrmLstClientes
             Cancelado = True
             FrmAbm.IdCliente = 0
             FrmAbm.ShowDialog()
+            FrmAbm.Dispose()
             If Not Cancelado And ConBusqueda Then
                 ListarClientes()
             End If
@@ -72,6 +73,7 @@ Public Class FrmLstClientes
             Id = Val(LW.SelectedItems.Item(0).Text)
             FrmAbm.IdCliente = Id
             FrmAbm.ShowDialog()
+            FrmAbm.Dispose()
             FrmAbm = Nothing
             If Not Cancelado Then
                 ListarClientes()
@@ -101,6 +103,7 @@ Public Class FrmLstClientes
         Dim KeyAscii As Integer = 0
         KeyAscii = Asc(e.KeyChar)
         ControlarTextoNum(TxNro, KeyAscii, 0, False, False, False)
+        e.KeyChar = Chr(KeyAscii)
         If Asc(e.KeyChar) = Keys.Return Then
             ListarClientes()
         End If

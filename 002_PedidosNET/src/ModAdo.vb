@@ -62,15 +62,15 @@ Public Sub CargarPrefijos()
         ' Prefix length depends on article type: 3 characters for type 6, 1 for type 20 and 2 for
         ' all others. For example, Art_id "ABC123" gives "ABC" for type 6 and "AB" for type 3.
         ' UNION removes duplicate pairs.
-        MSQL = "Select Distinct Tp_id,Substring(Art_id,1,3) as Prefijo From articulo Where Tp_id = 6 "
+        MSQL = "Select Distinct Tp_id,Mid(Art_id,1,3) as Prefijo From articulo Where Tp_id = 6 "
         MSQL &= vbNewLine
         MSQL &= " UNION "
         MSQL &= vbNewLine
-        MSQL &= "Select Distinct Tp_id,Substring(Art_id,1,1) as Prefijo From articulo Where Tp_id = 20 "
+        MSQL &= "Select Distinct Tp_id,Mid(Art_id,1,1) as Prefijo From articulo Where Tp_id = 20 "
         MSQL &= vbNewLine
         MSQL &= " UNION "
         MSQL &= vbNewLine
-        MSQL &= "Select Distinct Tp_id,Substring(Art_id,1,2) as Prefijo From articulo Where Not Tp_id In (6,20) "
+        MSQL &= "Select Distinct Tp_id,Mid(Art_id,1,2) as Prefijo From articulo Where Not Tp_id In (6,20) "
         MSQL &= vbNewLine
         MSQL &= " Order By 1,2 "
 
@@ -367,6 +367,7 @@ Public Function Main() As Boolean
             'MySQL
             If VerificarDriverMySQL() = False Then
                 InstalarDriver()
+                VerificarDriverMySQL()
             End If
 
             If ConectarMySQL(MsgEx, IP) = False Then
@@ -467,10 +468,11 @@ Public Function ProximoId(ByVal Mcn As ADODB.Connection, ByVal Campo As String, 
     rs.Open(SQL, Mcn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
     If Not IsDBNull(rs.Fields("Mayor").Value) Then
-        Return rs.Fields("Mayor").Value + 1
+        ProximoId = rs.Fields("Mayor").Value + 1
     Else
-        Return 1
+        ProximoId = 1
     End If
+    rs.Close()
 
 End Function
 
@@ -508,9 +510,7 @@ Public Function HoraServer(Optional ByVal ConSegundos As Boolean = False) As Str
     If ModoConexion = 1 Then
 
         MSQL = "Select"
-        MSQL &= " Right('00' + Ltrim(Str(Datepart(hh,GetDate()))),2) + ':'"
-        MSQL &= " + Right('00' + Ltrim(Str(Datepart(mi,GetDate()))),2) + ':'"
-        MSQL &= " + Right('00' + Ltrim(Str(Datepart(ss,GetDate()))),2)"
+        MSQL &= " Format(Time(),'hh:nn:ss')"
         MSQL &= " As Hora"
 
         Rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
@@ -643,7 +643,7 @@ Public Sub ListarPeriodosPN(ByRef Cbo As ComboBox, ByVal CantPerAnt As Integer)
 
     Dim MsgRet As String = ""
     If ModoConexion = 1 Then
-        MSQL = "Select NumPer,MesPN , ' ' , Ltrim(Str(Anio)) as Periodo From RangoPeriodo "
+        MSQL = "Select NumPer,MesPN & ' ' & Ltrim(Str(Anio)) as Periodo From RangoPeriodo "
         ' Covers the current period plus CantPerAnt earlier ones. For example, current 120 with
         ' CantPerAnt 3 lists 117 to 120, newest first.
         MSQL &= " Where NumPer Between " & (CodigoActual - CantPerAnt) & " and " & CodigoActual
@@ -665,18 +665,18 @@ Public Function ExisteTabla(ByVal Mcn As ADODB.Connection, ByVal Tabla As String
     Dim Rs As New ADODB.Recordset
 
     If ModoConexion = 1 Then
-        ' Quotes are doubled because the name is placed inside a string literal.
-        MSQL = "Select Name From SysObjects Where Upper(Name) = '" & UCase(Replace(Tabla, "'", "''")) & "'"
+        Return ExisteTablaAccess(Mcn, Tabla)
     Else
         MSQL = "SELECT * FROM information_schema.TABLES"
-        MSQL &= " WHERE table_schema = 'miniped'"
+        MSQL &= " WHERE table_schema = DATABASE()"
         MSQL &= " AND table_name = '" & Replace(Tabla, "'", "''") & "'"
     End If
     Rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
     Rs.Open(MSQL, Mcn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
 
-    Return Rs.RecordCount > 0
+    ExisteTabla = Rs.RecordCount > 0
+    Rs.Close()
 
 
 End Function

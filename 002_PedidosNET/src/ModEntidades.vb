@@ -122,11 +122,11 @@ Module ModEntidades
                     Case ADODB.DataTypeEnum.adSmallInt, ADODB.DataTypeEnum.adInteger, ADODB.DataTypeEnum.adTinyInt, _
                     ADODB.DataTypeEnum.adBigInt, _
                     ADODB.DataTypeEnum.adUnsignedInt, ADODB.DataTypeEnum.adUnsignedSmallInt, _
-                    ADODB.DataTypeEnum.adUnsignedTinyInt
+                    ADODB.DataTypeEnum.adUnsignedTinyInt, ADODB.DataTypeEnum.adBoolean
                         SqlUpd = SqlUpd & sCampo & " = " & FormatoEntero(sVal)
                     Case ADODB.DataTypeEnum.adSingle, ADODB.DataTypeEnum.adDouble, _
-                    ADODB.DataTypeEnum.adDecimal, ADODB.DataTypeEnum.adCurrency
-                        SqlUpd = SqlUpd & sCampo & " = " & ModTeclas.FormatoNumero(Val(sVal))
+                    ADODB.DataTypeEnum.adDecimal, ADODB.DataTypeEnum.adCurrency, ADODB.DataTypeEnum.adNumeric
+                        SqlUpd = SqlUpd & sCampo & " = " & ModTeclas.FormatoNumero(Val(Replace(sVal, ",", ".")))
                     Case ADODB.DataTypeEnum.adDBTimeStamp, ADODB.DataTypeEnum.adDate, _
                     ADODB.DataTypeEnum.adDBTime, ADODB.DataTypeEnum.adDBDate
                         If sVal <> "" Then
@@ -148,10 +148,12 @@ Module ModEntidades
 
             SqlUpd = SqlUpd & vbCrLf
             SqlUpd = SqlUpd & " Where " & CondicionUdp
+            R.Close()
 
             Return True
 
         Catch ex As Exception
+            If R.State Then R.Close()
             MsgRet = ex.Message & vbCrLf & "(Generar Update)"
             Return False
         End Try
@@ -198,7 +200,7 @@ Module ModEntidades
                                 Case ADODB.DataTypeEnum.adSmallInt, ADODB.DataTypeEnum.adInteger, ADODB.DataTypeEnum.adTinyInt, _
                                     ADODB.DataTypeEnum.adBigInt, _
                                     ADODB.DataTypeEnum.adUnsignedInt, ADODB.DataTypeEnum.adUnsignedSmallInt, _
-                                    ADODB.DataTypeEnum.adUnsignedTinyInt, ADODB.DataTypeEnum.adNumeric
+                                    ADODB.DataTypeEnum.adUnsignedTinyInt
                                     Prop.SetValue(Entidad, CInt(R.Fields(Prop.Name).Value), Nothing)
                                 Case ADODB.DataTypeEnum.adCurrency
                                     iVal = Val(R.Fields(Prop.Name).Value)
@@ -206,11 +208,14 @@ Module ModEntidades
                                 Case ADODB.DataTypeEnum.adSingle, ADODB.DataTypeEnum.adDouble, _
                                     ADODB.DataTypeEnum.adDecimal
                                     Prop.SetValue(Entidad, CDbl(R.Fields(Prop.Name).Value), Nothing)
+                                Case ADODB.DataTypeEnum.adNumeric
+                                    Prop.SetValue(Entidad, Convert.ChangeType(R.Fields(Prop.Name).Value, Prop.PropertyType), Nothing)
                                 Case ADODB.DataTypeEnum.adDBTimeStamp, ADODB.DataTypeEnum.adDate, _
                                     ADODB.DataTypeEnum.adDBTime, ADODB.DataTypeEnum.adDBDate
                                     sFecha = R.Fields(Prop.Name).Value
                                     Prop.SetValue(Entidad, sFecha, Nothing)
-                                Case ADODB.DataTypeEnum.adChar, ADODB.DataTypeEnum.adVarChar
+                                Case ADODB.DataTypeEnum.adChar, ADODB.DataTypeEnum.adVarChar, _
+                                    ADODB.DataTypeEnum.adWChar, ADODB.DataTypeEnum.adVarWChar
                                     Prop.SetValue(Entidad, R.Fields(Prop.Name).Value, Nothing)
                             End Select
                         Else
@@ -219,7 +224,8 @@ Module ModEntidades
                                     ADODB.DataTypeEnum.adDBTime, ADODB.DataTypeEnum.adDBDate
                                     sFecha = R.Fields(Prop.Name).Value
                                     Prop.SetValue(Entidad, sFecha, Nothing)
-                                Case ADODB.DataTypeEnum.adChar, ADODB.DataTypeEnum.adVarChar
+                                Case ADODB.DataTypeEnum.adChar, ADODB.DataTypeEnum.adVarChar, _
+                                    ADODB.DataTypeEnum.adWChar, ADODB.DataTypeEnum.adVarWChar
                                     Prop.SetValue(Entidad, R.Fields(Prop.Name).Value, Nothing)
                             End Select
                         End If
@@ -338,11 +344,11 @@ Module ModEntidades
                     Case ADODB.DataTypeEnum.adSmallInt, ADODB.DataTypeEnum.adInteger, ADODB.DataTypeEnum.adTinyInt, _
                     ADODB.DataTypeEnum.adBigInt, _
                     ADODB.DataTypeEnum.adUnsignedInt, ADODB.DataTypeEnum.adUnsignedSmallInt, _
-                    ADODB.DataTypeEnum.adUnsignedTinyInt
+                    ADODB.DataTypeEnum.adUnsignedTinyInt, ADODB.DataTypeEnum.adBoolean
                         SqlInsert = SqlInsert & FormatoEntero(sVal)
                     Case ADODB.DataTypeEnum.adSingle, ADODB.DataTypeEnum.adDouble, _
-                    ADODB.DataTypeEnum.adDecimal, ADODB.DataTypeEnum.adCurrency
-                        SqlInsert = SqlInsert & ModTeclas.FormatoNumero(Val(sVal))
+                    ADODB.DataTypeEnum.adDecimal, ADODB.DataTypeEnum.adCurrency, ADODB.DataTypeEnum.adNumeric
+                        SqlInsert = SqlInsert & ModTeclas.FormatoNumero(Val(Replace(sVal, ",", ".")))
                     Case ADODB.DataTypeEnum.adDBTimeStamp, ADODB.DataTypeEnum.adDate, _
                     ADODB.DataTypeEnum.adDBTime, ADODB.DataTypeEnum.adDBDate
                         If sVal <> "" Then
@@ -363,10 +369,12 @@ Module ModEntidades
             Next
 
             SqlInsert = SqlInsert & ")"
+            R.Close()
 
             Return True
 
         Catch ex As Exception
+            If R.State Then R.Close()
             MsgRet = ex.Message & vbCrLf & "(Generar Insert)"
             Return False
         End Try
@@ -402,7 +410,7 @@ Module ModEntidades
         Select Case UCase(TypeName(Ctrl))
 
             Case "TEXTBOX"
-                Resp = Val(Ctrl.Text)
+                Resp = Val(Replace(Ctrl.Text, ",", "."))
             Case "COMBOBOX"
                 C = Ctrl
                 If C.SelectedIndex >= 0 Then Resp = C.SelectedValue
@@ -497,12 +505,12 @@ Module ModEntidades
                         iVal = GetValorNumericoControl(Ctrl)
                         Prop.SetValue(Entidad, iVal, Nothing)
                     Case ADODB.DataTypeEnum.adSingle, ADODB.DataTypeEnum.adDouble, _
-                    ADODB.DataTypeEnum.adDecimal
+                    ADODB.DataTypeEnum.adDecimal, ADODB.DataTypeEnum.adNumeric
                         Prop.SetValue(Entidad, GetValorNumericoControl(Ctrl), Nothing)
                     Case ADODB.DataTypeEnum.adDBTimeStamp, ADODB.DataTypeEnum.adDate, _
                     ADODB.DataTypeEnum.adDBTime, ADODB.DataTypeEnum.adDBDate
                         sVal = GetValorTextoControl(Ctrl)
-                        sFecha = CDate(sVal).ToString("dd/MM/yyyy")
+                        sFecha = If(sVal = "", "", CDate(sVal).ToString("dd/MM/yyyy"))
                         Prop.SetValue(Entidad, sFecha, Nothing)
                     Case ADODB.DataTypeEnum.adChar, ADODB.DataTypeEnum.adWChar, _
                     ADODB.DataTypeEnum.adVarChar, ADODB.DataTypeEnum.adVarWChar
@@ -511,10 +519,12 @@ Module ModEntidades
                 End Select
 
             Next
+            R.Close()
 
             Return True
 
         Catch ex As Exception
+            If R.State Then R.Close()
             MsgRet = ex.Message & vbCrLf & "(Cargar entidad desde formulario)"
             Return False
         End Try
@@ -588,11 +598,10 @@ Module ModEntidades
         Dim Ck As CheckBox = Nothing
         Dim Cr As RadioButton = Nothing
 
-        Try
-
-            For Each C In Frm.Controls
-                If C.Tag Is Nothing Then Continue For
-                If C.Tag = "" Then Continue For
+        For Each C In Frm.Controls
+            If C.Tag Is Nothing Then Continue For
+            If C.Tag = "" Then Continue For
+            Try
                 Select Case UCase(TypeName(C))
                     Case "TEXTBOX"
                         C.Text = ""
@@ -606,11 +615,10 @@ Module ModEntidades
                         Cr = C
                         Cr.Checked = False
                 End Select
-            Next
+            Catch ex As Exception
 
-        Catch ex As Exception
-
-        End Try
+            End Try
+        Next
 
     End Sub
 

@@ -67,6 +67,7 @@ Module ModGets
             Rs.Close()
             Return True
         Catch ex As Exception
+            If Rs.State Then Rs.Close()
             Return False
 
         End Try
@@ -204,9 +205,9 @@ Module ModGets
         Dim SSql As String = ""
         Dim Valor As String = ""
         Dim rs As New Recordset
-        SSql = "Select SHA1(MD5('" & TextoSql(Cadena) & "')) As Valor "
+        SSql = "Select SHA1(MD5(?)) As Valor "
         rs.CursorLocation = CursorLocationEnum.adUseClient
-        rs.Open(SSql, Cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
+        rs.Open(Comando(Cn, SSql, Cadena), , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
         If rs.RecordCount > 0 Then
             Valor = rs.Fields(0).Value
         End If
@@ -224,8 +225,8 @@ Module ModGets
     Public Function ActualizarCadenaPass(ByVal Vnd_NroVen As Long, ByVal NewPass As String, ByRef MsgRet As String) As Boolean
         Dim SSql As String = ""
         Try
-            SSql = "update clientes Set pass_ingr = SHA1(MD5('" & TextoSql(NewPass) & "')) where vnd_nroven = " & Vnd_NroVen
-            Cn.Execute(SSql)
+            SSql = "update clientes Set pass_ingr = SHA1(MD5(?)) where vnd_nroven = ?"
+            Comando(Cn, SSql, NewPass, Vnd_NroVen).Execute()
             Return True
         Catch ex As Exception
             MsgRet = ex.Message & vbCrLf & "(Actualizando contraseña)"
@@ -672,7 +673,7 @@ Module ModGets
     ''' <param name="Art_id">Id de artículo</param>
     ''' <returns>Retorna el código del tipo de pedido</returns>
     ''' <remarks></remarks>
-    Public Function GetTipoPedidoArticulo(ByVal Art_id As String, Optional ByVal Cat_id As Integer = 0) As Integer
+    Public Function GetTipoPedidoArticulo(ByVal Art_id As String, Optional ByRef Cat_id As Integer = 0) As Integer
         Dim SSql As String = ""
         Dim rs As New Recordset
         Dim Tp_id As Integer = 0
@@ -956,7 +957,7 @@ Module ModGets
         SSql = "Select par_bloquearcarga from parametros"
         rs.CursorLocation = CursorLocationEnum.adUseClient
         rs.Open(SSql, Cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
-        Habilitados = rs.Fields(0).Value = 1
+        Habilitados = rs.Fields(0).Value <> 1
         rs.Close()
         Return Habilitados
     End Function

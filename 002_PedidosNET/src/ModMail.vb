@@ -29,16 +29,16 @@ Module ModMail
         Msg = New Mail.MailMessage
         Host = My.Computer.Name
 
-        ' An attachment path that does not exist is skipped without notice, and the message is
-        ' still sent without it.
-        If Adjunto <> "" Then
-            If System.IO.File.Exists(Adjunto) Then
-                Dim Archivo As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(Adjunto)
-                Msg.Attachments.Add(Archivo)
-            End If
-        End If
-
         Try
+
+            ' An attachment path that does not exist is skipped without notice, and the message is
+            ' still sent without it.
+            If Adjunto <> "" Then
+                If System.IO.File.Exists(Adjunto) Then
+                    Dim Archivo As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(Adjunto)
+                    Msg.Attachments.Add(Archivo)
+                End If
+            End If
 
             ' Usr is both the sender address and the login account. from is only the display name.
             Msg.From = New Mail.MailAddress(Usr, from)
@@ -72,6 +72,10 @@ Module ModMail
                 MsgBox(ex.Message)
             End If
             Return False
+        Finally
+            ' Disposing the message releases the attached file.
+            Msg.Dispose()
+            If Smtp IsNot Nothing Then Smtp.Dispose()
         End Try
 
     End Function

@@ -53,7 +53,7 @@ Module ModTeclas
         End Select
 
         ' Drops a digit once the decimal part is full. Example: "12.50" with 2 decimals gives Pos
-        ' 3 and Largo 5. A digit typed with the caret at index 4 or 5 is dropped, while the
+        ' 3 and Largo 5. A digit typed with the caret at index 3, 4 or 5 is dropped, while the
         ' integer part can still grow.
         If HuboTecleo Then
 
@@ -64,7 +64,7 @@ Module ModTeclas
                 If Pos > 0 Then
                     If Decimales = (Largo - Pos) Then
                         If Tx.SelectionLength = 0 Then
-                            If Tx.SelectionStart > Pos Then
+                            If Tx.SelectionStart >= Pos Then
                                 KeyAscii = 0
                                 Exit Sub
                             End If

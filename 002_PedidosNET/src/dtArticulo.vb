@@ -43,6 +43,7 @@ Public Class dtArticulo
             Else
                 ' On this path, and on errors, _Articulo is left as the caller passed it.
                 MsgRet = "No se encontró un artículo para el código " & Codigo
+                R.Close()
                 Return False
             End If
             R.Close()
@@ -82,9 +83,8 @@ Public Class dtArticulo
             R.Close()
             Return ListaCodigos
         Catch ex As Exception
-            ' Errors are swallowed, so the caller gets the rows read so far and cannot tell a
-            ' failure from an empty table.
-            Return ListaCodigos
+            ' Errors reach the caller, so a failure is not taken for an empty table.
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -117,7 +117,7 @@ Public Class dtArticulo
             R.Close()
             Return ListaCodigos
         Catch ex As Exception
-            Return ListaCodigos
+            Throw
         End Try
     End Function
 
@@ -153,7 +153,7 @@ Public Class dtArticulo
             R.Close()
             Return Lista
         Catch ex As Exception
-            Return Lista
+            Throw
         End Try
     End Function
 #End Region

@@ -334,14 +334,14 @@ Public Class dtCliente
         Dim _cli As ClienteLst = Nothing
         Try
             If ModoConexion = 1 Then
-                Sql = "Select c.Vnd_NroVen,Vnd_Ape + ' ' + Vnd_Nom as Cliente,Count(*) as Cantidad "
+                Sql = "Select c.Vnd_NroVen,Vnd_Ape + ' ' + Vnd_Nom as Cliente,Count(p.Pd_id) as Cantidad "
             Else
-                Sql = "Select c.Vnd_NroVen,CONCAT(Vnd_Ape , ' ' , Vnd_Nom) as Cliente,Count(*) as Cantidad "
+                Sql = "Select c.Vnd_NroVen,CONCAT(Vnd_Ape , ' ' , Vnd_Nom) as Cliente,Count(p.Pd_id) as Cantidad "
             End If
             Sql &= " From clientes c left join pedido p on c.vnd_nroven = p.NroVenLid"
             Sql &= " Where c.NroVenDis = " & NroVenDis
             Sql &= " And c.Nv_id <= 3 "
-            Sql &= " Group By c.Vnd_NroVen,CONCAT(Vnd_Ape , ' ' , Vnd_Nom) "
+            Sql &= " Group By c.Vnd_NroVen,Vnd_Ape,Vnd_Nom "
             Sql &= " Order By 2 " 'Apellido y Nombre
             rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
             rs.Open(Sql, Mcn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
@@ -374,7 +374,7 @@ Public Class dtCliente
             End If
             Sql &= " From clientes c Left Join pedido p On c.Vnd_NroVen = p.Vnd_NroVen "
             Sql &= " Where c.NroVenLid = " & NroVenLid
-            Sql &= " Group By c.Vnd_NroVen,CONCAT(Vnd_Ape , ' ' , Vnd_Nom) "
+            Sql &= " Group By c.Vnd_NroVen,Vnd_Ape,Vnd_Nom "
             Sql &= " Order By 2 " 'Apellido y Nombre
             rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
             rs.Open(Sql, Mcn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
@@ -483,6 +483,7 @@ Public Class dtCliente
                 Mov.Fecha = FechaServer()
                 Mov.NumPer = NumPerActual
                 If Not NewGrabarMovimiento(Mcn, Mov, MsgRet) Then
+                    RsP.Close()
                     Mcn.RollbackTrans()
                     Return False
                 End If
@@ -674,6 +675,7 @@ Public Class dtCliente
             Call GetValoresDocumentoCliente(Mcn, NewLider, TipoDocLidNew, NroDocLidNew, "")
             Call GetValoresDocumentoCliente(Mcn, NroVenDisNew, TipoDocDisNew, NroDocDisNew, "")
             Call GetValoresDocumentoCliente(Mcn, NroVenGerNew, TipoDocGerNew, NroDocGerNew, "")
+            NewDivId = Comando(Mcn, "Select Div_id From clientes Where Vnd_NroVen = ?", NewLider).Execute().Fields(0).Value
             If ConTransaccion Then
                 Mcn.BeginTrans()
                 TransActiva = True

@@ -188,17 +188,18 @@ Public Class dtExportar
             '----------PARA MOVCLIENTES
 
             sql = "Select * from movclientes "
-            ' This section filters on CliActual instead of the parameters. For a level other than
-            ' 1 or 2, no Where is added and every movclientes row is exported.
-            Select Case CliActual.Nv_id
+            sql = sql & " Where numper = " & NumPer
+            Select Case Nv_id
                 Case 1
                     If SoloDistribucionPropia = False Then
-                        sql = sql & " Where nrovenger = " & CliActual.Vnd_NroVen
+                        sql = sql & " And nrovenger = " & Vnd_NroVen
                     Else
-                        sql = sql & " Where nrovendis = " & CliActual.Vnd_NroVen
+                        sql = sql & " And nrovendis = " & Vnd_NroVen
                     End If
                 Case 2
-                    sql = sql & " Where nrovendis = " & CliActual.Vnd_NroVen
+                    sql = sql & " And nrovendis = " & Vnd_NroVen
+                Case 3
+                    sql = sql & " And nrovenlid = " & Vnd_NroVen
             End Select
 
             If GrabarSqlEnArchivo(Mcn, Archivo, sql, 1, True, MsgRet, "|", "[MOVCLIENTES]", True) = False Then
@@ -224,7 +225,7 @@ Public Class dtExportar
             sql = sql & vbCrLf
             sql = sql & " FROM clientes  "
             sql = sql & vbCrLf
-            sql = sql & " Where (Vnd_Modif = 1) Or (vnd_demovil=1) "
+            sql = sql & " Where ((Vnd_Modif = 1) Or (vnd_demovil=1)) "
             sql = sql & vbCrLf
             Select Case Nv_id
                 Case 1
@@ -337,6 +338,14 @@ Public Class dtExportar
                 Case 3
                     sql = sql & " And p.nrovenlid  = " & Vnd_NroVen
             End Select
+            ' The same packages as the orders section.
+            If nropaq = 0 Then
+                sql = sql & " And p.nropaq = 0"
+            ElseIf IncorporarNuevos = False Then
+                sql = sql & " And p.nropaq = " & nropaq
+            Else
+                sql = sql & " And p.nropaq In(0, " & nropaq & ")"
+            End If
             sql = sql & " Order By 1 "
 
             If GrabarSqlEnArchivo(Mcn, Archivo, sql, 1, False, MsgRet, "|", "[OFERTAS]", True) = False Then
@@ -384,6 +393,7 @@ Public Class dtExportar
         rs.Open(sql, Mcn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
         ret = rs.Fields(0).Value
+        rs.Close()
 
         Return ret
     End Function
@@ -420,7 +430,7 @@ Public Class dtExportar
                 LblMsg.Refresh()
             End If
 
-            If GrabarRegistroPaquete(Mcn, NumPer, Vnd_NroVen, Nv_id, ArchivoEnviar, MsgRet, nropaq) = False Then
+            If GrabarRegistroPaquete(Mcn, NumPer, Vnd_NroVen, Nv_id, ArchivoEnviar, MsgRet, nropaq, SoloDistribucionPropia) = False Then
                 Return False
             End If
 
@@ -518,7 +528,7 @@ Public Class dtExportar
     Private Function GrabarRegistroPaquete(ByVal Mcn As Connection, ByVal NumPer As Integer, _
                                            ByVal Vnd_NroVen As Long, ByVal Nv_id As Integer, _
                                            ByRef ArchivoSmj As String, ByRef MsgRet As String, _
-                                           Optional ByVal nropaq As Long = 0) As Boolean
+                                           Optional ByVal nropaq As Long = 0, Optional ByVal SoloDistribucionPropia As Boolean = False) As Boolean
         Dim Condicion As String = ""
         Dim CantPedidos As Long
         Dim CantDist As Long
@@ -572,7 +582,11 @@ Public Class dtExportar
             sql = sql & " Where numper = " & NumPer
             Select Case Nv_id
                 Case 1
-                    sql = sql & " and nrovenger = " & Vnd_NroVen
+                    If SoloDistribucionPropia = False Then
+                        sql = sql & " and nrovenger = " & Vnd_NroVen
+                    Else
+                        sql = sql & " and nrovendis = " & Vnd_NroVen
+                    End If
                 Case 2
                     sql = sql & " and nrovendis = " & Vnd_NroVen
                 Case 3

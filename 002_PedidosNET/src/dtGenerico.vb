@@ -71,7 +71,7 @@ Public Class dtGenerico
 
     ''' <summary>
     ''' The query must return the code in column 0 and the description in column 1; column names are
-    ''' ignored.
+    ''' ignored. A query that fails raises its error to the caller.
     ''' </summary>
     Public Function GetRegistrosPorSql(ByVal Mcn As ADODB.Connection, ByVal Sql As String, Optional ByVal PrimeroNulo As Boolean = False) As List(Of Genericos)
 
@@ -96,7 +96,7 @@ Public Class dtGenerico
 
         Catch ex As Exception
 
-            Return ListaGenerica
+            Throw
 
         End Try
     End Function
@@ -122,6 +122,7 @@ Public Class dtGenerico
             Regcustom.Codigo = Rs.Fields("Codigo").Value
             Regcustom.Descripcion = Rs.Fields("Descripcion").Value
         End If
+        Rs.Close()
         Return Regcustom
     End Function
 
@@ -207,9 +208,7 @@ Public Class dtGenerico
             F.GenerarCodigo = GenerarCodigo
             F.ShowDialog()
             _Generico = F.RegGenerico
-            If _Generico.Codigo > 0 Then
-                F.Dispose()
-            End If
+            F.Dispose()
             Return True
 
         Catch ex As Exception
@@ -233,6 +232,7 @@ Public Class dtGenerico
         Rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         Rs.Open(Sql, Mcn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         HayRegistrosRelacionados = Rs.Fields("Cant").Value > 0
+        Rs.Close()
     End Function
 
     ''' <summary>
@@ -297,7 +297,7 @@ Public Class dtGenerico
             ' Closes a recordset left open by an earlier call so the same object can be reused.
             If Rs.State Then Rs.Close()
             Rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-            Rs.Open(Sql, Cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
+            Rs.Open(Sql, Mcn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
             Return True
 
         Catch ex As Exception

@@ -41,6 +41,7 @@ Public Class dtRangoPeriodo
                     ' When nothing matches, _RangoPeriodo keeps whatever value the caller passed
                     ' in.
                     MsgRet = "No se encontró un periodo para el número de periodo " & NumPer
+                    .Close()
                     Return False
                 End If
                 .Close()
@@ -49,6 +50,7 @@ Public Class dtRangoPeriodo
             Return True
 
         Catch ex As Exception
+            If R.State Then R.Close()
             MsgRet = ex.Message
             Return False
         End Try

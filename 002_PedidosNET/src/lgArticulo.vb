@@ -61,6 +61,7 @@ Public Class lgArticulo
                 If GetArticuloPorID(_str, _Articulo, MsgRet) = False Then Return False
                 Return True
             Else
+                FrmLstGenerico.Dispose()
                 Return False
             End If
         Catch ex As Exception

@@ -22,7 +22,7 @@ Public Class lgCliente
     Public Function GetListaClientes(Mcn As ADODB.Connection, ByRef Lista As List(Of Cliente), ApeNom As String, NroCli As Long, ByRef MsgRet As String, Optional Motor As Integer = 1)
         Dim _dtCliente As New dtCliente
         Dim _bln As Boolean = False
-        _bln = _dtCliente.GetListaClientes(Mcn, Lista, ApeNom, NroCli, MsgRet, 2)
+        _bln = _dtCliente.GetListaClientes(Mcn, Lista, ApeNom, NroCli, MsgRet, Motor)
         _dtCliente = Nothing
         Return _bln
     End Function

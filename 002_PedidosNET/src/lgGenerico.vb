@@ -143,7 +143,7 @@ Public Class lgGenerico
             Case "D"
                Sql = Sql & " Where " & Campos(ColBusqueda) & " = " & Str(Val(Replace(ValorBusqueda, ",", ".")))
             Case "F"
-               Sql = Sql & " Where " & Campos(ColBusqueda) & " = " & "Convert(DateTime,'" & Replace(Format(ValorBusqueda, "dd/mm/yyyy"), "'", "''") & "',103)"
+               Sql = Sql & " Where " & Campos(ColBusqueda) & " = " & "Convert(DateTime,'" & Replace(Format(CDate(ValorBusqueda), "dd/MM/yyyy"), "'", "''") & "',103)"
          End Select
       End If
       If FiltroSeleccion <> "" Then
@@ -186,7 +186,7 @@ Public Class lgGenerico
       Dim iCol As Integer = 0
 
       Try
-         If DT.GetRegistrosGralesPorSql(Cn, Sql, Rs, MsgRet) = False Then Return False
+         If DT.GetRegistrosGralesPorSql(Mcn, Sql, Rs, MsgRet) = False Then Return False
          ListaCampos = ""
          RsReg = New ADODB.Recordset
          RsReg = Rs.Clone(ADODB.LockTypeEnum.adLockUnspecified)
@@ -204,10 +204,10 @@ Public Class lgGenerico
 
          Do While Rs.EOF = False
             If PrimerCampoTag = False Then
-               kLW = LW.Items.Add(Rs(0).Value)
+               kLW = LW.Items.Add(Rs(0).Value & "")
                iCol = 1
             Else
-               kLW = LW.Items.Add(Rs(1).Value)
+               kLW = LW.Items.Add(Rs(1).Value & "")
                iCol = 2
             End If
             For i = iCol To Rs.Fields.Count - 1
@@ -228,6 +228,8 @@ Public Class lgGenerico
          End If
          CargarConsultaEnListView = True
       Catch ex As Exception
+         If Rs.State Then Rs.Close()
+         If RsReg IsNot Nothing AndAlso RsReg.State Then RsReg.Close()
          MsgRet = ex.Message & vbCrLf & "(Cargar Listview)"
          CargarConsultaEnListView = False
       End Try

@@ -145,6 +145,7 @@ Public Class lgPedido
       Dim LG As New lgArticulo
       Dim kart As New Articulo
       Dim ListaX As New List(Of ItemPedido)
+      Dim ItemsRestantes As New List(Of ItemPedido)(_ItemPedidos)
       Dim msg As String = ""
       Dim bTran As Boolean = False
 
@@ -187,7 +188,7 @@ Public Class lgPedido
                If LG.GetArticuloPorID(ki.Art_id, kart, MsgRet) And kart.Tp_id = kped.Tp_id Then ListaX.Add(ki)
             Next
             For Each ki In ListaX
-               _ItemPedidos.Remove(ki)
+               ItemsRestantes.Remove(ki)
             Next
 
             If Not DT.Grabar(Cn, kped, ListaX, MsgRet) Then
@@ -204,7 +205,7 @@ Public Class lgPedido
 
          Next
 
-         If _ItemPedidos.Count <> 0 Then
+         If ItemsRestantes.Count <> 0 Then
             MsgRet = "No se pudieron procesar algunos articulos"
             Cn.RollbackTrans()
             bTran = False

@@ -9,7 +9,7 @@ namespace ADODB
     public enum ParameterDirectionEnum { adParamInput = 1 }
     public enum DataTypeEnum
     {
-        adSmallInt = 2, adInteger = 3, adSingle = 4, adDouble = 5, adCurrency = 6, adDate = 7, adDecimal = 14,
+        adSmallInt = 2, adInteger = 3, adSingle = 4, adDouble = 5, adCurrency = 6, adDate = 7, adBoolean = 11, adDecimal = 14,
         adTinyInt = 16, adUnsignedTinyInt = 17, adUnsignedSmallInt = 18, adUnsignedInt = 19, adBigInt = 20,
         adChar = 129, adWChar = 130, adNumeric = 131, adDBDate = 133, adDBTime = 134, adDBTimeStamp = 135,
         adVarChar = 200, adLongVarChar = 201, adVarWChar = 202, adLongVarWChar = 203

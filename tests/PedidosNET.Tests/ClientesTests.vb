@@ -29,6 +29,14 @@ Public Class ClientesTests
         Assert.Equal({"1003", "CASTRO HILDA"}, Textos(Buscar("", "1003"))(0).Split("|"c).Take(2))
         Assert.Equal("1002", Buscar("", "30001002").Items(0).Text)
         Assert.Equal(10, Buscar("", "").Items.Count)
+        ' A letter typed into the number box is discarded, a digit is kept.
+        Dim F As New FrmLstClientes
+        Dim Teclas = {New KeyPressEventArgs("a"c), New KeyPressEventArgs("7"c)}
+        For Each Tecla In Teclas
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(F.TxNro, {Tecla})
+        Next
+        Assert.Equal({ChrW(0), "7"c}, Teclas.Select(Function(t) t.KeyChar))
+        F.Dispose()
         ' A distribuidor's empty search lists only its own distribution.
         Ingresar(300)
         Assert.Equal({"1004", "300"}, Buscar("", "").Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
@@ -106,7 +114,7 @@ Public Class ClientesTests
         F.Show()
         Application.DoEvents()
         Assert.Equal({"LOPEZ BEATRIZ"}, F.LWD.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-        Assert.Equal({"LOPEZ BEATRIZ", "PEREZ DIANA", "SOSA ELENA"}, F.LWL.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"LOPEZ BEATRIZ|-", "PEREZ DIANA|1", "SOSA ELENA|-"}, Textos(F.LWL))
         F.UbicarCliente(1003)
         Assert.Equal(202L, F.LWL.SelectedItems(0).Tag)
         Assert.Equal(1003L, F.LWR.SelectedItems(0).Tag)
@@ -124,7 +132,9 @@ Public Class ClientesTests
         NroVen_Sel = 0
         Assert.True(P.Aceptar())
         Assert.False(Cancelado)
+        Cn.Execute("Update clientes Set Div_id = 5 Where NroVenDis = 200")
         Assert.True(New lgCliente().MoverRevendedor(1003, NroVen_Sel, MsgRet, True, True), MsgRet)
+        Assert.Equal({"5"}, Filas("Select Div_id From clientes Where Vnd_NroVen = 1003"))
         P.NroVenDis = 300
         Assert.True(P.Listar(MsgRet), MsgRet)
         Assert.Empty(P.LW.Items)

@@ -47,9 +47,9 @@ Public Class InicioTests
     <Fact>
     Public Sub CargaBloqueadaInformaCampaniaCerrada()
         RecargarBase()
-        Assert.False(GetCargaHabilitada())
-        Cn.Execute("Update parametros Set par_bloquearcarga = 1")
         Assert.True(GetCargaHabilitada())
+        Cn.Execute("Update parametros Set par_bloquearcarga = 1")
+        Assert.False(GetCargaHabilitada())
         Cn.Execute("Update parametros Set par_bloquearcarga = 0")
     End Sub
 

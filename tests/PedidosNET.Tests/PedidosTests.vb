@@ -52,6 +52,11 @@ Public Class PedidosTests
         Assert.Equal("El cliente CASTRO HILDA es de otro liderazgo : SOSA ELENA", Rechazo(NuevoPedido(1, 1003), {Item("IN001", 1)}))
         Assert.StartsWith("Los pedidos de semijoyas deben tener al menos 6 unidades.", Rechazo(NuevoPedido(4, 1002), {Item("SJ001", 5)}))
         Assert.Equal("El pedido tiene 12 unidades y no se ha seleccionado la remera de la promo.", Rechazo(NuevoPedido(4, 1002), {Item("SJ001", 12)}))
+        ' An item of a type with no order is refused, and the caller's items stay as they were.
+        Dim Sueltos As New List(Of ItemPedido) From {Item("IN001", 1), Item("P1001", 1)}
+        Assert.False(New lgPedido().GrabarGrupoPedidos(0, New List(Of Pedido) From {NuevoPedido(1, 1002)}, Sueltos, MsgRet))
+        Assert.Equal("No se pudieron procesar algunos articulos", MsgRet)
+        Assert.Equal(2, Sueltos.Count)
         Assert.Equal(1L, CLng(Cn.Execute("Select Count(*) From pedido").Fields(0).Value))
     End Sub
 

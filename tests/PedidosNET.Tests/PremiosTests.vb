@@ -56,6 +56,10 @@ Public Class PremiosTests
         Assert.False(New lgExportar().GenerarArchivoPedidos(NumPerActual, 100, 1, Archivo, MsgRet))
         Assert.Equal("Ya no hay pedidos para armar nuevos paquetes.", MsgRet)
         Assert.Equal(1L, Cn.Execute("Select Count(*) From paquete_cliente").Fields(0).Value)
+        ' With the own distribution only, the orders of the other distributions stay pending.
+        Cn.Execute("Insert Into pedido (pd_id,vnd_nroven,nrovenger,nrovendis,nrovenlid,numper) Values (2,100,100,100,100,103),(3,1002,100,200,201,103)")
+        Assert.True(New lgExportar().GenerarArchivoPedidos(NumPerActual, 100, 1, Archivo, MsgRet, SoloDistribucionPropia:=True), MsgRet)
+        Assert.Equal({2, 0}, {Cn.Execute("Select nropaq From pedido Where pd_id = 2").Fields(0).Value, Cn.Execute("Select nropaq From pedido Where pd_id = 3").Fields(0).Value})
     End Sub
 
 End Class
