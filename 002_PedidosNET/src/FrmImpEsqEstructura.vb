@@ -16,12 +16,12 @@ Public Class FrmImpEsqEstructura
         Dim Todas As New ClienteLst
         Todas.Cliente = "(Todas)"
         CboDistrib.Items.Add(Todas)
-        If CliActual.Nv_id = 1 Then
+        If CliActual.Nv_id = Niveles.NvGerencia Then
             If Not New lgCliente().GetListaDistribuidores(Lista, Msg) Then MsgBox(Msg, MsgBoxStyle.Information, "Esquema de estructura")
             CboDistrib.Items.AddRange(Lista.ToArray)
         End If
         CboDistrib.SelectedIndex = 0
-        CboDistrib.Enabled = CliActual.Nv_id = 1
+        CboDistrib.Enabled = CliActual.Nv_id = Niveles.NvGerencia
     End Sub
 
     Private Sub BtnImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnImprimir.Click

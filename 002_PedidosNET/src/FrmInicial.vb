@@ -21,11 +21,11 @@ Public Class FrmInicial
         TxtBar = ModAdo.CliActual.Vnd_Ape & " " & ModAdo.CliActual.Vnd_Nom
         ' An Nv_id outside 1 to 3 shows the name with no role.
         Select Case ModAdo.CliActual.Nv_id
-            Case 1
+            Case Niveles.NvGerencia
                 TxtBar = TxtBar & " - GERENTE COMERCIAL"
-            Case 2
+            Case Niveles.NvDistribuidor
                 TxtBar = TxtBar & " - DISTRIBUIDOR"
-            Case 3
+            Case Niveles.NvLiderasGrupo
                 TxtBar = TxtBar & " - LÍDER DE GRUPO"
         End Select
 
@@ -89,7 +89,7 @@ Public Class FrmInicial
             MostrarDatosCliente()
 
             ' Levels 3 and above lose customer movements. The click handler repeats this check.
-            If ModAdo.CliActual.Nv_id >= 3 Then
+            If ModAdo.CliActual.Nv_id >= Niveles.NvLiderasGrupo Then
                 MovimientoDeClientesToolStripMenuItem.Visible = False
             End If
 
@@ -146,7 +146,7 @@ Public Class FrmInicial
         Dim Err As Exception
 
         Try
-            If ModAdo.CliActual.Nv_id >= 3 Then
+            If ModAdo.CliActual.Nv_id >= Niveles.NvLiderasGrupo Then
                 MsgBox("El movimiento de clientes no está disponible para líederes de grupo", MsgBoxStyle.Information, "Clientes")
                 Exit Sub
             End If

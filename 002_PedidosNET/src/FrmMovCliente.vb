@@ -28,7 +28,7 @@ Public Class FrmMovCliente
                     Exit Sub
                 End If
                 'distribución
-                If CliActual.Nv_id > 1 Then
+                If CliActual.Nv_id > Niveles.NvGerencia Then
                     If NroVenDis <> CliActual.NroVenDis Then
                         MsgBox("El cliente " & Nombre & " es de otra distribución", MsgBoxStyle.Information, "Ubicar Clientes")
                         Exit Sub
@@ -180,7 +180,7 @@ Public Class FrmMovCliente
             ItemB = LWL.SelectedItems(0)
             ' The level is checked against the database, so a client who is no longer a leader is
             ' refused.
-            If Nivel <> 3 Then
+            If Nivel <> Niveles.NvLiderasGrupo Then
                 MsgBox("El cliente " & LWL.SelectedItems(0).Text & " no tiene nivel de Lider.", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -246,7 +246,7 @@ Public Class FrmMovCliente
         ' and nothing is moved.
         Cancelado = True
         NroVen_Sel = 0
-        FrmPasarA.Nv_id_MosTrar = 3
+        FrmPasarA.Nv_id_MosTrar = Niveles.NvLiderasGrupo
         ' When the current user's vendor number is the gerencia itself, the dialog is scoped by
         ' gerencia; otherwise CliActual.Vnd_NroVen is passed as the distribution.
         If CliActual.Vnd_NroVen = NroVenGer Then

@@ -9,8 +9,8 @@ Public Class FrmSolicitudes
         Dim Lista As New List(Of SolicitudPremio)
         Dim Item As ListViewItem = Nothing
         LW.Items.Clear()
-        If Not New lgSolicitudPremio().GetListaSolicitudes(Lista, MsgRet, If(CliActual.Nv_id = 2, CliActual.Vnd_NroVen, 0), _
-                                                           If(CliActual.Nv_id = 3, CliActual.Vnd_NroVen, 0)) Then Return False
+        If Not New lgSolicitudPremio().GetListaSolicitudes(Lista, MsgRet, If(CliActual.Nv_id = Niveles.NvDistribuidor, CliActual.Vnd_NroVen, 0), _
+                                                           If(CliActual.Nv_id = Niveles.NvLiderasGrupo, CliActual.Vnd_NroVen, 0)) Then Return False
         For Each Sol As SolicitudPremio In Lista
             Item = LW.Items.Add(CStr(Sol.Vnd_NroVen))
             Item.SubItems.Add(Sol.Cliente)

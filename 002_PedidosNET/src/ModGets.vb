@@ -254,11 +254,11 @@ Module ModGets
             SSql = SSql & " FROM pedido p INNER JOIN item_pedido it ON p.pd_id = it.pd_id "
             SSql = SSql & " Where p.NumPer = " & NumPer
             Select Case CliActual.Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     SSql = SSql & " And p.NroVenGer = " & CliActual.Vnd_NroVen
-                Case 2
+                Case Niveles.NvDistribuidor
                     SSql = SSql & " And p.NroVenDis = " & CliActual.Vnd_NroVen
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     SSql = SSql & " And p.NroVenLid = " & CliActual.Vnd_NroVen
             End Select
             SSql = SSql & " And p.nropaq = " & nropaq
@@ -307,11 +307,11 @@ Module ModGets
             SSql = SSql & " FROM paquete_cliente p INNER JOIN clientes c "
             SSql = SSql & " ON p.vnd_nroven = c.vnd_nroven "
             Select Case CliActual.Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     SSql = SSql & " Where c.NroVenGer = " & CliActual.Vnd_NroVen
-                Case 2
+                Case Niveles.NvDistribuidor
                     SSql = SSql & " Where c.NroVenDis = " & CliActual.Vnd_NroVen
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     SSql = SSql & " Where c.NroVenLid = " & CliActual.Vnd_NroVen
             End Select
             SSql = SSql & " and p.numper = " & NumPerActual
@@ -444,15 +444,15 @@ Module ModGets
         Try
             EstructuraCliente(NroCli, NroVenGer, NroVenDis, NroVenLid, Nv_id)
             Select Case CliActual.Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     If CliActual.NroVenGer <> NroVenGer Then
                         Return False
                     End If
-                Case 2
+                Case Niveles.NvDistribuidor
                     If CliActual.NroVenDis <> NroVenDis Then
                         Return False
                     End If
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     If CliActual.NroVenLid <> NroVenLid Then
                         Return False
                     End If
@@ -471,11 +471,11 @@ Module ModGets
     Public Sub SeleccionarCliente(ByRef Vnd_NroVen As String, ByRef Cliente As String, Optional ByVal SoloConPuntaje As Boolean = False)
         Dim Filtro As String = ""
         Select Case CliActual.Nv_id
-            Case 1
+            Case Niveles.NvGerencia
                 Filtro = " c.NroVenGer = " & CliActual.Vnd_NroVen
-            Case 2
+            Case Niveles.NvDistribuidor
                 Filtro = " c.NroVenDis = " & CliActual.Vnd_NroVen
-            Case 3
+            Case Niveles.NvLiderasGrupo
                 Filtro = " c.NroVenLid = " & CliActual.Vnd_NroVen
         End Select
         If Not SoloConPuntaje Then
@@ -509,7 +509,7 @@ Module ModGets
         FrmLstGenerico.TituloBusqueda = "Ingrese las primeras letras del cliente y pulse ENTER"
         FrmLstGenerico.TituloForm = "Buscar Clientes"
         FrmLstGenerico.FiltroSeleccion = Filtro
-        If CliActual.Nv_id = 3 Then
+        If CliActual.Nv_id = Niveles.NvLiderasGrupo Then
             FrmLstGenerico.IniciarConDatos = True
         End If
         FrmLstGenerico.Orden = " Order By 2 "
@@ -637,11 +637,11 @@ Module ModGets
         Dim rs As New Recordset
         Dim Nro As Long = 0
         Select Case Nv_id
-            Case 1
+            Case Niveles.NvGerencia
                 SSql = "Select NroVenGer From clientes Where Vnd_NroVen = " & NroCli
-            Case 2
+            Case Niveles.NvDistribuidor
                 SSql = "Select NroVenDis From clientes Where Vnd_NroVen = " & NroCli
-            Case 3
+            Case Niveles.NvLiderasGrupo
                 SSql = "Select NroVenLid From clientes Where Vnd_NroVen = " & NroCli
         End Select
         rs.CursorLocation = CursorLocationEnum.adUseClient

@@ -298,13 +298,13 @@ Public Class dtCliente
             End If
             Sql &= " From clientes "
             Select Case CliActual.Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     Sql &= " Where NroVenGer = " & CliActual.Vnd_NroVen
                     Sql &= " And Nv_id <= 2 " 'Distribuidor o Lider
-                Case 2
+                Case Niveles.NvDistribuidor
                     Sql &= " Where NroVenDis = " & CliActual.Vnd_NroVen
                     Sql &= " And Nv_id = 2 "
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     Sql &= " Where NroVenDis = " & CliActual.NroVenDis
                     Sql &= " And Nv_id = 2 "
             End Select
@@ -403,11 +403,11 @@ Public Class dtCliente
         Dim Cantidad As Long = 0
         Sql = "Select Count(*) as Pedidos From pedido "
         Select Case Nivel
-            Case 1 'Gerente
+            Case Niveles.NvGerencia 'Gerente
                 Sql &= " Where NroVenGer = " & NroVen
-            Case 2 'Distribuidor
+            Case Niveles.NvDistribuidor 'Distribuidor
                 Sql &= " Where NroVenDis = " & NroVen
-            Case 3 'Lider
+            Case Niveles.NvLiderasGrupo 'Lider
                 Sql &= " Where NroVenLid = " & NroVen
             Case 4 'Revendedor
                 Sql &= " Where Vnd_NroVen = " & NroVen
@@ -498,7 +498,7 @@ Public Class dtCliente
             Sql &= ",vnd_modif = 1 "
             Sql &= " Where NroVenLid = " & NroVen
             Mcn.Execute(Sql)
-            Cantidad = CantidadPedidosPendientes(Mcn, NroVen, 3, SoloSinEmpaquetar) 'Como era Lider, paso a 3
+            Cantidad = CantidadPedidosPendientes(Mcn, NroVen, Niveles.NvLiderasGrupo, SoloSinEmpaquetar) 'Como era Lider
             If Cantidad > 0 Then
                 Mnsj = "El Lider " & GetNombreCliente(NroVen) & " tiene pedidos en el periodo actual que serán movidos a la nueva estructura."
                 Mnsj &= vbCrLf
@@ -528,7 +528,7 @@ Public Class dtCliente
             Mov.NroVenLid = NroVenLid
             Mov.NroVenDis = NroVenDis
             Mov.NroVenGer = NroVenGer
-            Mov.Nv_id = 3 'Lider
+            Mov.Nv_id = Niveles.NvLiderasGrupo 'Lider
             Mov.Tip_Mov = "B" 'Es una baja
             Mov.NroVenLidNew = NroVenDis
             Mov.NroVenDisNew = NroVenDis
@@ -627,7 +627,7 @@ Public Class dtCliente
             Mov.NroVenLidNew = NroVen
             Mov.NroVenDisNew = NroVenDis
             Mov.NroVenGerNew = NroVenGer
-            Mov.Nv_id_New = 3
+            Mov.Nv_id_New = Niveles.NvLiderasGrupo
             Mov.Fecha = FechaServer()
             Mov.NumPer = NumPerActual
             If Not NewGrabarMovimiento(Mcn, Mov, MsgRet) Then
@@ -760,7 +760,7 @@ Public Class dtCliente
         Dim Valores_SubReps(0) As Object
         Dim RptName As String = ""
         Try
-            If CliActual.Nv_id = 1 Then 'Gerente
+            If CliActual.Nv_id = Niveles.NvGerencia Then 'Gerente
                 Sql = "Select va.NroVenger as NroGer ,va.Gerente "
                 Sql &= ",va.NroVenDis as NroDis,va.Distribuidor "
                 Sql &= ",va.Localidad "
@@ -791,7 +791,7 @@ Public Class dtCliente
                 Sql = "Select NroVenGer,NroVenDis,NroVenLid,CONCAT(Vnd_Ape , ' ', Vnd_Nom) as Lider"
             End If
             Sql &= " From clientes Where Nv_id <= 3 "
-            If CliActual.Nv_id = 1 Then 'Gerente
+            If CliActual.Nv_id = Niveles.NvGerencia Then 'Gerente
                 Sql &= " And NroVenGer = " & CliActual.Vnd_NroVen
                 If NroVenDis <> 0 Then Sql &= " And NroVenDis = " & NroVenDis
             Else
@@ -857,11 +857,11 @@ Public Class dtCliente
                 End If
                 Sql &= vbCrLf
                 Select Case CliActual.Nv_id
-                    Case 1 'Gerente
+                    Case Niveles.NvGerencia 'Gerente
                         Sql &= " and c.nrovenger = " & CliActual.Vnd_NroVen
-                    Case 2 'Distribuidor
+                    Case Niveles.NvDistribuidor 'Distribuidor
                         Sql &= " and c.nrovendis = " & CliActual.Vnd_NroVen
-                    Case 3 'Lider
+                    Case Niveles.NvLiderasGrupo 'Lider
                         Sql &= " and c.nrovenlid = " & CliActual.Vnd_NroVen
                 End Select
                 Sql &= vbCrLf

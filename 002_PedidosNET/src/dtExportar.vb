@@ -190,15 +190,15 @@ Public Class dtExportar
             sql = "Select * from movclientes "
             sql = sql & " Where numper = " & NumPer
             Select Case Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     If SoloDistribucionPropia = False Then
                         sql = sql & " And nrovenger = " & Vnd_NroVen
                     Else
                         sql = sql & " And nrovendis = " & Vnd_NroVen
                     End If
-                Case 2
+                Case Niveles.NvDistribuidor
                     sql = sql & " And nrovendis = " & Vnd_NroVen
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     sql = sql & " And nrovenlid = " & Vnd_NroVen
             End Select
 
@@ -228,15 +228,15 @@ Public Class dtExportar
             sql = sql & " Where ((Vnd_Modif = 1) Or (vnd_demovil=1)) "
             sql = sql & vbCrLf
             Select Case Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     If SoloDistribucionPropia = False Then
                         sql = sql & " And nrovenger = " & Vnd_NroVen
                     Else
                         sql = sql & " And nrovendis = " & Vnd_NroVen
                     End If
-                Case 2
+                Case Niveles.NvDistribuidor
                     sql = sql & " And nrovendis = " & Vnd_NroVen
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     sql = sql & " And nrovenlid = " & Vnd_NroVen
             End Select
             ' YaExisteElArchivo is True when Dir returns "", that is when the file is absent.
@@ -261,15 +261,15 @@ Public Class dtExportar
             sql = sql & " Where p.numper = " & NumPer
             sql = sql & vbCrLf
             Select Case Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     If SoloDistribucionPropia = False Then
                         sql = sql & " And p.nrovenger = " & Vnd_NroVen
                     Else
                         sql = sql & " And p.nrovendis = " & Vnd_NroVen
                     End If
-                Case 2
+                Case Niveles.NvDistribuidor
                     sql = sql & " And p.nrovendis = " & Vnd_NroVen
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     sql = sql & " And p.nrovenlid = " & Vnd_NroVen
             End Select
             sql = sql & vbCrLf
@@ -303,15 +303,15 @@ Public Class dtExportar
             sql = sql & " FROM solicitudpremio "
             sql = sql & " Where numper = " & NumPer
             Select Case Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     If SoloDistribucionPropia = False Then
                         sql = sql & " And vnd_nroven In (select vnd_nroven from clientes where nrovenger = " & Vnd_NroVen & ")"
                     Else
                         sql = sql & " And vnd_nroven In (select vnd_nroven from clientes where nrovendis = " & Vnd_NroVen & ")"
                     End If
-                Case 2
+                Case Niveles.NvDistribuidor
                     sql = sql & " And vnd_nroven In (select vnd_nroven from clientes where nrovendis = " & Vnd_NroVen & ")"
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     sql = sql & " And vnd_nroven In (select vnd_nroven from clientes where nrovenlid = " & Vnd_NroVen & ")"
             End Select
             sql = sql & " Order By 1 "
@@ -327,15 +327,15 @@ Public Class dtExportar
             sql = sql & " on po.pd_id = p.pd_id "
             sql = sql & " Where p.numper = " & NumPer
             Select Case Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     If SoloDistribucionPropia = False Then
                         sql = sql & " And p.nrovenger  = " & Vnd_NroVen
                     Else
                         sql = sql & " And p.nrovendis  = " & Vnd_NroVen
                     End If
-                Case 2
+                Case Niveles.NvDistribuidor
                     sql = sql & " And p.nrovendis  = " & Vnd_NroVen
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     sql = sql & " And p.nrovenlid  = " & Vnd_NroVen
             End Select
             ' The same packages as the orders section.
@@ -374,15 +374,15 @@ Public Class dtExportar
         'Cuento todos los pedidos pendientes
         sql = "Select Count(*) as Cant From pedido "
         Select Case CliActual.Nv_id
-            Case 1
+            Case Niveles.NvGerencia
                 If SoloDistribucionPropia = False Then
                     sql = sql & " Where NroVenGer = " & CliActual.Vnd_NroVen
                 Else
                     sql = sql & " Where NroVenDis = " & CliActual.Vnd_NroVen
                 End If
-            Case 2
+            Case Niveles.NvDistribuidor
                 sql = sql & " Where NroVenDis = " & CliActual.Vnd_NroVen
-            Case 3
+            Case Niveles.NvLiderasGrupo
                 sql = sql & " Where NroVenLid = " & CliActual.Vnd_NroVen
         End Select
 
@@ -581,15 +581,15 @@ Public Class dtExportar
             sql = "update pedido set nropaq = " & nropaq
             sql = sql & " Where numper = " & NumPer
             Select Case Nv_id
-                Case 1
+                Case Niveles.NvGerencia
                     If SoloDistribucionPropia = False Then
                         sql = sql & " and nrovenger = " & Vnd_NroVen
                     Else
                         sql = sql & " and nrovendis = " & Vnd_NroVen
                     End If
-                Case 2
+                Case Niveles.NvDistribuidor
                     sql = sql & " and nrovendis = " & Vnd_NroVen
-                Case 3
+                Case Niveles.NvLiderasGrupo
                     sql = sql & " and nrovenlid = " & Vnd_NroVen
             End Select
             sql = sql & " and nropaq = 0"

@@ -34,7 +34,7 @@ Public Class dtSolicitudPremio
             Sql &= " From solicitudpremio s Inner Join clientes c On c.vnd_nroven = s.vnd_nroven"
             Sql &= " Left Join premio p On p.pre_codigo = s.pre_codigo Left Join articulo a On a.art_id = s.art_id"
             Sql &= " Where s.numper = ?"
-            If CliActual.Nv_id <= 3 Then Sql &= " And c." & CamposNivel(CliActual.Nv_id) & " = ?" : Valores.Add(CInt(CliActual.Vnd_NroVen))
+            If CliActual.Nv_id <= Niveles.NvLiderasGrupo Then Sql &= " And c." & CamposNivel(CliActual.Nv_id) & " = ?" : Valores.Add(CInt(CliActual.Vnd_NroVen))
             If NroVenDis <> 0 Then Sql &= " And c.NroVenDis = ?" : Valores.Add(CInt(NroVenDis))
             If NroVenLid <> 0 Then Sql &= " And c.NroVenLid = ?" : Valores.Add(CInt(NroVenLid))
             Sql &= " Order By Cliente,s.sol_id"

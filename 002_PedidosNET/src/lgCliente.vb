@@ -80,7 +80,7 @@ Public Class lgCliente
         ' Below level 3, manager, distributor and leader come from the presenter's structure.
         ' Otherwise they come from the logged-in client. The leader document below follows the
         ' same split.
-        If CliActual.Nv_id < 3 Then
+        If CliActual.Nv_id < Niveles.NvLiderasGrupo Then
             If _dt.GetEstructuraCliente(Cn, _Cliente.Vnd_NroVen_Ini, _Cliente.NroVenGer, _Cliente.NroVenDis, _Cliente.NroVenLid, MsgRet) = False Then Return False
         Else
             If _dt.GetEstructuraCliente(Cn, CliActual.Vnd_NroVen, _Cliente.NroVenGer, _Cliente.NroVenDis, _Cliente.NroVenLid, MsgRet) = False Then Return False
@@ -91,7 +91,7 @@ Public Class lgCliente
         ' aborts validation.
         If _dt.GetValoresDocumentoCliente(Cn, _Cliente.NroVenGer, _Cliente.TipoDocGer, _Cliente.NroDocGer, MsgRet) = False Then Return False
         If _dt.GetValoresDocumentoCliente(Cn, _Cliente.NroVenDis, _Cliente.TipoDocDis, _Cliente.NroDocDis, MsgRet) = False Then Return False
-        If CliActual.Nv_id < 3 Then
+        If CliActual.Nv_id < Niveles.NvLiderasGrupo Then
             If _dt.GetValoresDocumentoCliente(Cn, _Cliente.NroVenLid, _Cliente.TipoDocLid, _Cliente.NroDocLid, MsgRet) = False Then Return False
         Else
             If _dt.GetValoresDocumentoCliente(Cn, CliActual.Vnd_NroVen, _Cliente.TipoDocLid, _Cliente.NroDocLid, MsgRet) = False Then Return False
