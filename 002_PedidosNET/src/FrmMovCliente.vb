@@ -113,8 +113,8 @@ Public Class FrmMovCliente
         Dim I As Integer = 0
         Dim Msg As String = ""
         Dim Rs As New ADODB.Recordset
-        Dim MoverLideres As Boolean = False
-        Dim SQL As String = ""
+        Dim MoverPresentados As Boolean = False
+        Dim MsgRet As String = ""
         Dim AgregoNvo As Boolean = False
         Dim CliLider As New lgCliente
         Dim ok As Boolean
@@ -135,8 +135,8 @@ Public Class FrmMovCliente
         Msg &= vbCrLf
         Msg &= "Pulse NO para solamente subirlos a lider"
         T = MsgBox(Msg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Subir Revendedores")
-        ' The answer is passed as MoverLideres to every SubirRevendedor call below.
-        MoverLideres = IIf(T = MsgBoxResult.Yes, True, False)
+        ' The answer is passed as MoverPresentados to every SubirRevendedor call below.
+        MoverPresentados = IIf(T = MsgBoxResult.Yes, True, False)
 
         ' Each checked reseller is promoted in turn with a fresh lgCliente. A failure stops the
         ' loop, and nothing here undoes the resellers already processed.
@@ -144,10 +144,10 @@ Public Class FrmMovCliente
             If LWR.Items(I).Checked = True Then
                 NroVen = Val(LWR.Items(I).Tag)
                 CliLider = New lgCliente
-                ok = CliLider.SubirRevendedor(NroVen, SQL, MoverLideres, True)
+                ok = CliLider.SubirRevendedor(NroVen, MsgRet, MoverPresentados, True)
                 If ok = False Then
                     CliLider = Nothing
-                    If SQL <> "" Then MsgBox(SQL, MsgBoxStyle.Information, "Subir a Lider")
+                    If MsgRet <> "" Then MsgBox(MsgRet, MsgBoxStyle.Information, "Subir a Lider")
                     Exit Sub
                 End If
                 CliLider = Nothing
@@ -160,11 +160,11 @@ Public Class FrmMovCliente
     End Sub
     Public Sub Bajar()
         Dim NroVen As Long = 0
-        Dim SQL As String = ""
+        Dim MsgRet As String = ""
         Dim T As Integer = 0
         Dim I As Integer = 0
         Dim Msg As String = ""
-        Dim DesOp As Boolean = True
+        Dim SoloSinEmpaquetar As Boolean = True
         Dim CliLider As New lgCliente
         Dim Nivel As Integer = 0
         Dim ItemB As ListViewItem = Nothing
@@ -188,11 +188,11 @@ Public Class FrmMovCliente
             T = MsgBox("¿Confirma bajar a nivel revendedor el lider " & LWL.SelectedItems(0).Text & "?", _
                         MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Bajar Lider")
             If T = MsgBoxResult.No Then Exit Sub
-            DesOp = True
-            ok = CliLider.BajarLider(NroVen, SQL, DesOp)
+            SoloSinEmpaquetar = True
+            ok = CliLider.BajarLider(NroVen, MsgRet, SoloSinEmpaquetar)
             If ok = False Then
                 CliLider = Nothing
-                If SQL <> "" Then MsgBox(SQL, MsgBoxStyle.Information)
+                If MsgRet <> "" Then MsgBox(MsgRet, MsgBoxStyle.Information)
                 Exit Sub
             End If
             CliLider = Nothing
@@ -216,12 +216,12 @@ Public Class FrmMovCliente
         Dim NroVenLid As Long = 0
         Dim NroVen As Long = 0
         Dim NroVenDes As Long = 0
-        Dim SQL As String = ""
+        Dim MsgRet As String = ""
         Dim T As Integer = 0
         Dim I As Integer = 0
         Dim Msg As String = ""
         Dim Rs As New ADODB.Recordset
-        Dim BtnVisible As Boolean = True
+        Dim SoloSinEmpaquetar As Boolean = True
         Dim Opc As Integer = 0
         Dim CliLider As New lgCliente
         Dim ok As Boolean
@@ -246,7 +246,7 @@ Public Class FrmMovCliente
         ' and nothing is moved.
         Cancelado = True
         NroVen_Sel = 0
-        FrmPasarA.Nv_id_MosTrar = Niveles.NvLiderasGrupo
+        FrmPasarA.Nv_id_Mostrar = Niveles.NvLiderasGrupo
         ' When the current user's vendor number is the gerencia itself, the dialog is scoped by
         ' gerencia; otherwise CliActual.Vnd_NroVen is passed as the distribution.
         If CliActual.Vnd_NroVen = NroVenGer Then
@@ -266,17 +266,17 @@ Public Class FrmMovCliente
         NroVenDes = NroVen_Sel
 
         'PLANTEO LOS MOVIMIENTOS DE REVENDEDORES Y CLIENTE
-        BtnVisible = True
+        SoloSinEmpaquetar = True
         ' Same per-item pattern as Subir: the first failure stops the loop, and the resellers
         ' already moved are not undone here.
         For I = 0 To LWR.Items.Count - 1
             If LWR.Items(I).Checked = True Then
                 NroVen = Val(LWR.Items(I).Tag)
                 CliLider = New lgCliente
-                ok = CliLider.MoverRevendedor(NroVen, NroVenDes, SQL, True, BtnVisible)
+                ok = CliLider.MoverRevendedor(NroVen, NroVenDes, MsgRet, True, SoloSinEmpaquetar)
                 If ok = False Then
                     CliLider = Nothing
-                    If SQL <> "" Then MsgBox(SQL, MsgBoxStyle.Information, "Cambiar de Lider")
+                    If MsgRet <> "" Then MsgBox(MsgRet, MsgBoxStyle.Information, "Cambiar de Lider")
                     Exit Sub
                 End If
                 CliLider = Nothing
@@ -294,12 +294,12 @@ Public Class FrmMovCliente
     Public Sub CargarListaDistrib()
         Dim CliLider As New lgCliente
         Dim LstClientes As New List(Of ClienteLst)
-        Dim SQL As String = ""
+        Dim MsgRet As String = ""
         Dim I As Integer = 0
         Dim Ele As ListViewItem = Nothing
         Try
-            If CliLider.GetListaDistribuidores(LstClientes, SQL) = False Then
-                MsgBox(SQL, MsgBoxStyle.Information, "Movimiento de clientes")
+            If CliLider.GetListaDistribuidores(LstClientes, MsgRet) = False Then
+                MsgBox(MsgRet, MsgBoxStyle.Information, "Movimiento de clientes")
                 Exit Sub
             End If
             ' Cleared only after a successful read, so a failed read keeps the previous
@@ -322,7 +322,7 @@ Public Class FrmMovCliente
     Public Sub CargarListaLideres()
         Dim CliLider As New lgCliente
         Dim LstClientes As New List(Of ClienteLst)
-        Dim SQL As String = ""
+        Dim MsgRet As String = ""
         Dim I As Integer = 0
         Dim Ele As ListViewItem = Nothing
         Dim NroVenDis As Long = 0
@@ -347,8 +347,8 @@ Public Class FrmMovCliente
 
             LblDis.Text = ""
             NroVenDis = Val(LWD.SelectedItems(0).Tag)
-            If CliLider.GetListaLideres(LstClientes, NroVenDis, SQL) = False Then
-                MsgBox(SQL, MsgBoxStyle.Information, "Movimiento de clientes")
+            If CliLider.GetListaLideres(LstClientes, NroVenDis, MsgRet) = False Then
+                MsgBox(MsgRet, MsgBoxStyle.Information, "Movimiento de clientes")
                 Exit Sub
             End If
             LWL.Items.Clear()
@@ -380,7 +380,7 @@ Public Class FrmMovCliente
     Public Sub CargarListaRevendedores()
         Dim CliLider As New lgCliente
         Dim LstClientes As New List(Of ClienteLst)
-        Dim SQL As String = ""
+        Dim MsgRet As String = ""
         Dim I As Integer = 0
         Dim Ele As ListViewItem = Nothing
         Dim NroVenLid As Long = 0
@@ -397,8 +397,8 @@ Public Class FrmMovCliente
             LblLid.Text = ""
             
             NroVenLid = Val(LWL.SelectedItems(0).Tag)
-            If CliLider.GetListaRevendedores(LstClientes, NroVenLid, SQL) = False Then
-                MsgBox(SQL, MsgBoxStyle.Information, "Movimiento de clientes")
+            If CliLider.GetListaRevendedores(LstClientes, NroVenLid, MsgRet) = False Then
+                MsgBox(MsgRet, MsgBoxStyle.Information, "Movimiento de clientes")
                 Exit Sub
             End If
             ' Cleared only after the read succeeds. On failure LWR keeps its old rows while LblLid

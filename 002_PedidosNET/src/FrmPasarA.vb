@@ -1,11 +1,11 @@
 ''' <summary>
-''' Destination pick for FrmMovCliente.Mover (default instance): lists the clients of level Nv_id_MosTrar
+''' Destination pick for FrmMovCliente.Mover (default instance): lists the clients of level Nv_id_Mostrar
 ''' in the gerencia NroVenGer (or else the distribution NroVenDis) except NroVenExcl. Accepting a row
 ''' sets NroVen_Sel and Cancelado = False.
 ''' </summary>
 Public Class FrmPasarA
 
-    Public Nv_id_MosTrar As Integer = 0
+    Public Nv_id_Mostrar As Integer = 0
     Public NroVenGer As Long = 0
     Public NroVenDis As Long = 0
     Public NroVenExcl As Long = 0
@@ -19,7 +19,7 @@ Public Class FrmPasarA
             Cmd.CommandText = "Select Vnd_NroVen,Vnd_Ape,Vnd_Nom From clientes Where Nv_id = ? And " & _
                 IIf(NroVenGer <> 0, "NroVenGer", "NroVenDis") & " = ? And Vnd_NroVen <> ? Order By Vnd_Ape,Vnd_Nom"
             Cmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-            Cmd.Parameters.Append(Cmd.CreateParameter("Nv_id", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , Nv_id_MosTrar))
+            Cmd.Parameters.Append(Cmd.CreateParameter("Nv_id", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , Nv_id_Mostrar))
             Cmd.Parameters.Append(Cmd.CreateParameter("NroVen", ADODB.DataTypeEnum.adBigInt, ADODB.ParameterDirectionEnum.adParamInput, , IIf(NroVenGer <> 0, NroVenGer, NroVenDis)))
             Cmd.Parameters.Append(Cmd.CreateParameter("NroVenExcl", ADODB.DataTypeEnum.adBigInt, ADODB.ParameterDirectionEnum.adParamInput, , NroVenExcl))
             Rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient

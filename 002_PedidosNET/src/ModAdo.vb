@@ -45,7 +45,7 @@ Public BloquearCarga As Boolean
 Public ValoresCodigos As New List(Of String)
 Public ValoresCodigosU50 As New List(Of String)
 
-Public VersionMySQ As String = ""
+Public VersionMySQL As String = ""
 
 ''' <summary>
 ''' Appends without clearing Prefijos, so calling twice duplicates entries. On error a message box
@@ -197,9 +197,9 @@ Public Function ConectarMySQL(ByRef MsgRet As String, Optional ByVal IP As Strin
 
         Password = "<MYSQL_PASSWORD>"
 
-        ' The driver name must match the one VerificarDriverMySQL found. Any VersionMySQ other
+        ' The driver name must match the one VerificarDriverMySQL found. Any VersionMySQL other
         ' than "5.2", including the initial empty string, selects the 5.1 name.
-        If VersionMySQ = "5.2" Then
+        If VersionMySQL = "5.2" Then
             MConect = "Driver={MySQL ODBC 5.2 ANSI Driver}"
         Else
             MConect = "Driver={MySQL ODBC 5.1 Driver}"
@@ -290,7 +290,7 @@ Public Function VerificarDriverMySQL() As Boolean
         ValName = "Driver"
         Path = My.Computer.Registry.GetValue(PathReg, ValName, "")
         If Path <> "" Then
-            VersionMySQ = "5.1"
+            VersionMySQL = "5.1"
             Return True
         End If
 
@@ -300,7 +300,7 @@ Public Function VerificarDriverMySQL() As Boolean
         Path = ""
         Path = My.Computer.Registry.GetValue(PathReg, ValName, "")
         If Path <> "" Then
-            VersionMySQ = "5.2"
+            VersionMySQL = "5.2"
             Return True
         End If
 

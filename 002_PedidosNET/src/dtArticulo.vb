@@ -92,7 +92,7 @@ Public Class dtArticulo
     ''' </summary>
     ''' <param name="Mcn">Conexión con la base de Datos</param>
     Public Function GetListaRegistros(ByVal Mcn As ADODB.Connection, Optional SoloUnd50 As Boolean = False) As List(Of Articulo)
-        Dim ListaCodigos As New List(Of Articulo)
+        Dim ListaArticulos As New List(Of Articulo)
         Dim ArtAux As Articulo = Nothing
         Dim Sql As String = ""
         Dim R As New ADODB.Recordset
@@ -110,12 +110,12 @@ Public Class dtArticulo
             While Not R.EOF
 
                 ArtAux = GetArticuloFromRecordSet(R)
-                ListaCodigos.Add(ArtAux)
+                ListaArticulos.Add(ArtAux)
 
                 R.MoveNext()
             End While
             R.Close()
-            Return ListaCodigos
+            Return ListaArticulos
         Catch ex As Exception
             Throw
         End Try

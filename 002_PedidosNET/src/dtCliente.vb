@@ -443,14 +443,14 @@ Public Class dtCliente
         Dim rs As New ADODB.Recordset
         Dim RsP As ADODB.Recordset = New ADODB.Recordset
         Dim TransActiva As Boolean = False
-        Dim NroVenGer As Long = 0, NroVenLid As Long = 0, NroVenDis As Long = 0, Nuevo_NroVenLid As Long = 0
+        Dim NroVenGer As Long = 0, NroVenLid As Long = 0, NroVenDis As Long = 0, Nv_id As Long = 0
         Dim TipoDoc As String = "", NroDoc As String = ""
         Dim Cantidad As Long = 0, Existen As Long = 0
         Dim Respuesta As Integer = 0
         Dim Mnsj As String = ""
         Dim Mov As MovCliente = Nothing
         Try
-            Call EstructuraCliente(NroVen, NroVenGer, NroVenDis, NroVenLid, Nuevo_NroVenLid)
+            Call EstructuraCliente(NroVen, NroVenGer, NroVenDis, NroVenLid, Nv_id)
             Call GetValoresDocumentoCliente(Mcn, NroVenDis, TipoDoc, NroDoc, "")
             Mcn.BeginTrans()
             TransActiva = True
@@ -564,13 +564,13 @@ Public Class dtCliente
         Dim Sql As String = ""
         Dim rs As New ADODB.Recordset
         Dim TransActiva As Boolean = False
-        Dim NroVenGer As Long = 0, NroVenLid As Long = 0, NroVenDis As Long = 0, NewLider As Long = 0
+        Dim NroVenGer As Long = 0, NroVenLid As Long = 0, NroVenDis As Long = 0, Nv_id As Long = 0
         Dim Cantidad As Long = 0, Existen As Long = 0
         Dim Respuesta As Integer
         Dim Mnsj As String
         Dim Mov As MovCliente = Nothing
         Try
-            Call EstructuraCliente(NroVen, NroVenGer, NroVenDis, NroVenLid, NewLider)
+            Call EstructuraCliente(NroVen, NroVenGer, NroVenDis, NroVenLid, Nv_id)
             Mcn.BeginTrans()
             TransActiva = True
             'Cambiar el nrovenlid y cambiar el Nv_id 

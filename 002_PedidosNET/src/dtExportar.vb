@@ -168,7 +168,7 @@ Public Class dtExportar
 
         Dim NombArchivo As String = ""
         Dim Archivo As String = ""
-        Dim YaExisteElArchivo As Boolean = False
+        Dim NoExisteElArchivo As Boolean = False
         Try
 
 
@@ -239,11 +239,11 @@ Public Class dtExportar
                 Case Niveles.NvLiderasGrupo
                     sql = sql & " And nrovenlid = " & Vnd_NroVen
             End Select
-            ' YaExisteElArchivo is True when Dir returns "", that is when the file is absent.
+            ' NoExisteElArchivo is True when Dir returns "", that is when the file is absent.
             ' Passed as CrearArchivo, it creates the file if MOVCLIENTES wrote nothing and appends
             ' after its section otherwise.
-            YaExisteElArchivo = (Dir(Archivo, FileAttribute.Normal) = "")
-            If GrabarSqlEnArchivo(Mcn, Archivo, sql, 1, YaExisteElArchivo, MsgRet, "|", "[CLIENTES]", True) = False Then
+            NoExisteElArchivo = (Dir(Archivo, FileAttribute.Normal) = "")
+            If GrabarSqlEnArchivo(Mcn, Archivo, sql, 1, NoExisteElArchivo, MsgRet, "|", "[CLIENTES]", True) = False Then
                 Return False
             End If
 
@@ -445,7 +445,7 @@ Public Class dtExportar
         Dim ftp As System.Net.FtpWebRequest = Nothing
         Dim Usuario As String = ""
         Dim Clave As String = ""
-        Dim Servior As String = ""
+        Dim Servidor As String = ""
         Dim NombreArchivo As String = ""
         Dim DireccionCompleta As String = ""
         Dim partes() As String = Nothing
@@ -454,11 +454,11 @@ Public Class dtExportar
         Try
             Usuario = "usuario@pedidos.example"
             Clave = "<FTP_PASSWORD>"
-            Servior = "www.pedidos.example"
+            Servidor = "www.pedidos.example"
             ' Archivo serves both as the remote file name and, joined to CarpetaDestino, as the
             ' local file that is read.
             NombreArchivo = Archivo
-            DireccionCompleta = "ftp://" & Servior & "/" & NombreArchivo
+            DireccionCompleta = "ftp://" & Servidor & "/" & NombreArchivo
             ArchivoLocal = CarpetaDestino & "\" & NombreArchivo
             ftp = DirectCast(Net.FtpWebRequest.Create(DireccionCompleta), System.Net.FtpWebRequest)
             ' Clearing the proxy stops the request from using the system default proxy, since
@@ -489,7 +489,7 @@ Public Class dtExportar
         Dim ftp As System.Net.FtpWebRequest
         Dim Usuario As String = ""
         Dim Clave As String = ""
-        Dim Servior As String = ""
+        Dim Servidor As String = ""
         Dim NombreArchivo As String = ""
         Dim DireccionCompleta As String = ""
         Dim partes() As String = Nothing
@@ -497,11 +497,11 @@ Public Class dtExportar
         Try
             Usuario = "usuario@pedidos.example"
             Clave = "<FTP_PASSWORD>"
-            Servior = "www.pedidos.example"
+            Servidor = "www.pedidos.example"
             partes = Split(OrigenArchivo, "\")
             NombreArchivo = partes(UBound(partes))
 
-            DireccionCompleta = "ftp://" & Servior & "/" & NombreArchivo
+            DireccionCompleta = "ftp://" & Servidor & "/" & NombreArchivo
             ftp = DirectCast(Net.FtpWebRequest.Create(DireccionCompleta), System.Net.FtpWebRequest)
             ftp.Proxy = Nothing
             ftp.Credentials = New Net.NetworkCredential(Usuario, Clave)

@@ -125,7 +125,7 @@ Public Class ClientesTests
         Assert.True(New lgCliente().BajarLider(202, MsgRet, True), MsgRet)
 
         ' FrmPasarA as Mover opens it for a distribuidor, leaving out the selected leader.
-        Dim P As New FrmPasarA With {.Nv_id_MosTrar = 3, .NroVenDis = 200, .NroVenExcl = 201}
+        Dim P As New FrmPasarA With {.Nv_id_Mostrar = 3, .NroVenDis = 200, .NroVenExcl = 201}
         P.Show()
         Assert.Equal({"1002|BENITEZ GABRIELA"}, Textos(P.LW))
         Cancelado = True
