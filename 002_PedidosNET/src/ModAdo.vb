@@ -208,7 +208,7 @@ Public Function ConectarMySQL(ByRef MsgRet As String, Optional ByVal IP As Strin
         MConect &= ";Server=" & IP
 
         MConect &= ";Port=3306;Option=4"
-        MConect &= ";St mt="
+        MConect &= ";Stmt="
         MConect &= ";Database=" & "ped_demo"
         MConect &= ";Uid=root"
         MConect &= ";Pwd=" & Password

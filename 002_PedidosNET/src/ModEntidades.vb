@@ -454,7 +454,6 @@ Module ModEntidades
         Dim sCampo As String = ""
         Dim sVal As String = ""
         Dim iVal As Double = 0
-        Dim lVal As Long = 0
         Dim sFecha As String = ""
         Dim SqlCad As String = ""
         Dim R As New ADODB.Recordset
@@ -498,9 +497,7 @@ Module ModEntidades
                     ADODB.DataTypeEnum.adUnsignedInt, ADODB.DataTypeEnum.adUnsignedSmallInt, _
                     ADODB.DataTypeEnum.adUnsignedTinyInt
 
-                        lVal = CInt(GetValorNumericoControl(Ctrl))
-
-                        Prop.SetValue(Entidad, CInt(lVal), Nothing)
+                        Prop.SetValue(Entidad, CInt(GetValorNumericoControl(Ctrl)), Nothing)
                     Case ADODB.DataTypeEnum.adCurrency
                         iVal = GetValorNumericoControl(Ctrl)
                         Prop.SetValue(Entidad, iVal, Nothing)

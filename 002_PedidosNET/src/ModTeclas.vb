@@ -85,7 +85,6 @@ Module ModTeclas
                 KeyAscii = 0
                 If Tx.Text = "" Then
                     Tx.Text = "0." & ReplicateString("0", Decimales)
-                    Dim newText = Tx.Text.Clone()
                     Tx.SelectionStart = 2
                     Tx.SelectionLength = Decimales
 

@@ -504,7 +504,7 @@ Public Class dtCliente
                 Mnsj &= vbCrLf
                 Mnsj &= "¿Desea continuar de todos modos?"
                 Respuesta = MsgBox(Mnsj, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Control de pedidos")
-                If Respuesta = 7 Then 'No
+                If Respuesta = MsgBoxResult.No Then
                     Mcn.RollbackTrans()
                     Return False
                 End If
@@ -588,7 +588,7 @@ Public Class dtCliente
                 Mnsj &= vbCrLf
                 Mnsj &= "¿Desea continuar de todos modos?"
                 Respuesta = MsgBox(Mnsj, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Control de pedidos")
-                If Respuesta = 7 Then 'No
+                If Respuesta = MsgBoxResult.No Then
                     Mcn.RollbackTrans()
                     Return False
                 End If
@@ -700,7 +700,7 @@ Public Class dtCliente
                 Mnsj &= vbCrLf
                 Mnsj &= "¿Desea continuar de todos modos?"
                 Respuesta = MsgBox(Mnsj, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Control de pedidos")
-                If Respuesta = 7 Then 'No
+                If Respuesta = MsgBoxResult.No Then
                     If ConTransaccion Then Mcn.RollbackTrans()
                     Return False
                 End If

@@ -28,9 +28,9 @@ Public Class dtExportar
             nropaq = ProximoId(Mcn, "nropaq", "paquete_cliente", whr, -1)
         End If
         sVend = Vnd_NroVen
-        sVend = ReplicateString("0", CInt(8 - Len(sVend))) & sVend
+        sVend = ReplicateString("0", 8 - Len(sVend)) & sVend
         sPer = CStr(NumPer)
-        sPer = ReplicateString("0", CInt(5 - Len(sPer))) & sPer
+        sPer = ReplicateString("0", 5 - Len(sPer)) & sPer
         NombArchivo = "PCLI_" & sVend & "_" & sPer & "_PAQ_" & nropaq & ".txt"
         Return NombArchivo
     End Function
