@@ -528,7 +528,7 @@ namespace CRPEAuto
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
     [global::System.Runtime.InteropServices.GuidAttribute("66589BB0-8F68-11D0-AA69-00A0C9274B91")]
-	public class SubreportLinksClass : IRSubreportLinks, SubreportLinks, System.Collections.IEnumerable
+	public class SubreportLinksClass : ICRSubreportLinks, SubreportLinks, System.Collections.IEnumerable
     {
         /// <summary>
         /// Both field arguments cross as VARIANTs. The first is the main report field and the
@@ -885,7 +885,7 @@ namespace CRPEAuto
   [ComImport, Guid("66589901-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(SectionClass))] public interface Section : ICRSection { }
   [ComImport, Guid("665898F1-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(SectionsClass))] public interface Sections : ICRSections { }
   [ComImport, Guid("66589951-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(SortFieldsClass))] public interface SortFields : ICRSortFields { }
-  [ComImport, Guid("66589BB1-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(SubreportLinksClass))] public interface SubreportLinks : IRSubreportLinks { }
+  [ComImport, Guid("66589BB1-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(SubreportLinksClass))] public interface SubreportLinks : ICRSubreportLinks { }
   [ComImport, Guid("66589B81-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(SummaryFieldDefinitionsClass))] public interface SummaryFieldDefinitions : ICRSummaryFieldDefinitions { }
   [ComImport, Guid("66589BD1-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(TabStopsClass))] public interface TabStops : ICRTabStops { }
   [ComImport, Guid("66589931-8F68-11D0-AA69-00A0C9274B91"), CoClass(typeof(TextObjectClass))] public interface TextObject : ICRTextObject { }
