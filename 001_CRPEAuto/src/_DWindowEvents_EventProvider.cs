@@ -36,7 +36,7 @@ namespace CRPEAuto
 			// The interop signature returns no HRESULT, so a container without this connection
 			// point throws here. The list then stays null and the next add tries Init again.
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-			m_ConnectionPoint = (IConnectionPoint) tmpConnectionPoint;
+			m_ConnectionPoint = tmpConnectionPoint;
 			// The list is created only here, together with the connection point, which keeps the
 			// two null or non-null in step.
 			m_aEventSinkHelpers = new ArrayList();
