@@ -62,13 +62,11 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
 				// Advise runs before the helper is recorded. If it throws, nothing is added to the
 				// list and nothing is left to unadvise.
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				// The cookie is the only handle that Unadvise accepts for this sink, so it must be
 				// stored before the helper can be found by remove.
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				// Each helper carries one delegate. Its other delegate fields stay null, so
 				// removal for any other event skips this helper.
 				tmpSinkHelper.m_ClosePrintWindowDelegate = Handler;
@@ -153,9 +151,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_ExportButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -223,9 +219,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_FirstPageButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -293,9 +287,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_LastPageButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -363,9 +355,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_PrevPageButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -433,9 +423,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_NextPageButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -502,9 +490,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_PrintButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -571,9 +557,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_CancelButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -641,9 +625,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_DeactivatePrintWindowDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -710,9 +692,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_ActivatePrintWindowDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -779,9 +759,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_CloseButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -848,9 +826,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_SearchButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -918,9 +894,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_PrintSetupButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -988,9 +962,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_RefreshButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -1057,9 +1029,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_ZoomLevelChangingDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -1127,9 +1097,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_GroupTreeButtonClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -1196,9 +1164,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_DrillOnGroupDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -1265,9 +1231,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_DrillOnDetailDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -1334,9 +1298,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_ShowGroupDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
@@ -1403,9 +1365,7 @@ namespace CRPEAuto
 					Init();
 				}
 				_DWindowEvents_SinkHelper tmpSinkHelper = new _DWindowEvents_SinkHelper();
-				int tmpCookie = 0;
-				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-				tmpSinkHelper.m_dwCookie = tmpCookie;				
+				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
 				tmpSinkHelper.m_RightMouseClickedDelegate = Handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
