@@ -6,10 +6,10 @@ namespace CRPEAuto
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// COM class for the engine's cross-tab group collection. ClassInterface 0 means no class
+    /// COM class for the engine's cross-tab group collection. ClassInterfaceType.None means no class
     /// interface is generated, so callers reach members only through the implemented interfaces.
     /// </summary>
-    [ClassInterface((short) 0), ComImport, Guid("66589B90-8F68-11D0-AA69-00A0C9274B91"), TypeLibType((short) 2)]
+    [ClassInterface(ClassInterfaceType.None), ComImport, Guid("66589B90-8F68-11D0-AA69-00A0C9274B91"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CrossTabGroupsClass : ICRCrossTabGroups, CrossTabGroups, IEnumerable
     {
         /// <summary>

@@ -7,7 +7,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for a report's database. It exposes only driver conversion and verification here.
     /// </summary>
-    [ClassInterface((short) 0), ComImport, TypeLibType((short) 2), Guid("66589940-8F68-11D0-AA69-00A0C9274B91")]
+    [ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("66589940-8F68-11D0-AA69-00A0C9274B91")]
     public class DatabaseClass : ICRDatabase, Database
     {
         /// <summary>

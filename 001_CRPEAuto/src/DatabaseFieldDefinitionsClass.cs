@@ -9,7 +9,7 @@ namespace CRPEAuto
     /// Read-only wrapper around database field definitions: only enumeration is exposed, with no
     /// Add or Delete.
     /// </summary>
-    [TypeLibType((short) 2), Guid("66589C50-8F68-11D0-AA69-00A0C9274B91"), ComImport, ClassInterface((short) 0)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("66589C50-8F68-11D0-AA69-00A0C9274B91"), ComImport, ClassInterface(ClassInterfaceType.None)]
     public class DatabaseFieldDefinitionsClass : ICRDatabaseFieldDefinitions, DatabaseFieldDefinitions, IEnumerable
     {
         /// <summary>

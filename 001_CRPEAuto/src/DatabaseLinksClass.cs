@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for the links between database tables.
     /// </summary>
-    [ClassInterface((short) 0), TypeLibType((short) 2), ComImport, Guid("66589C30-8F68-11D0-AA69-00A0C9274B91")]
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport, Guid("66589C30-8F68-11D0-AA69-00A0C9274B91")]
     public class DatabaseLinksClass : ICRDatabaseLinks, DatabaseLinks, IEnumerable
     {
         /// <summary>

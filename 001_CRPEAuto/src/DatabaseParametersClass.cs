@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// <summary>
     /// Read-only collection of database parameters. Only enumeration is declared.
     /// </summary>
-    [TypeLibType((short) 2), Guid("66589C40-8F68-11D0-AA69-00A0C9274B91"), ClassInterface((short) 0), ComImport]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("66589C40-8F68-11D0-AA69-00A0C9274B91"), ClassInterface(ClassInterfaceType.None), ComImport]
     public class DatabaseParametersClass : ICRDatabaseParameters, DatabaseParameters, IEnumerable
     {
         /// <summary>

@@ -7,7 +7,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for a single table of the report's database.
     /// </summary>
-    [TypeLibType((short) 2), ClassInterface((short) 0), Guid("66589C20-8F68-11D0-AA69-00A0C9274B91"), ComImport]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), Guid("66589C20-8F68-11D0-AA69-00A0C9274B91"), ComImport]
     public class DatabaseTableClass : ICRDatabaseTable, DatabaseTable
     {
         /// <summary>

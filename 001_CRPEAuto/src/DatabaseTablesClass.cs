@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for the collection of tables in a report's database.
     /// </summary>
-    [ClassInterface((short) 0), Guid("665899D0-8F68-11D0-AA69-00A0C9274B91"), ComImport, TypeLibType((short) 2)]
+    [ClassInterface(ClassInterfaceType.None), Guid("665899D0-8F68-11D0-AA69-00A0C9274B91"), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class DatabaseTablesClass : ICRDatabaseTables, DatabaseTables, IEnumerable
     {
         /// <summary>

@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for fields embedded inside another report object.
     /// </summary>
-    [ClassInterface((short) 0), Guid("66589B50-8F68-11D0-AA69-00A0C9274B91"), TypeLibType((short) 2), ComImport]
+    [ClassInterface(ClassInterfaceType.None), Guid("66589B50-8F68-11D0-AA69-00A0C9274B91"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport]
     public class EmbeddedFieldsClass : ICREmbeddedFields, EmbeddedFields, IEnumerable
     {
         /// <summary>

@@ -7,7 +7,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class holding a report's export settings.
     /// </summary>
-    [Guid("66589A50-8F68-11D0-AA69-00A0C9274B91"), ComImport, ClassInterface((short) 0), TypeLibType((short) 2)]
+    [Guid("66589A50-8F68-11D0-AA69-00A0C9274B91"), ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class ExportOptionsClass : ICRExportOptions, ExportOptions
     {
         /// <summary>

@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for the report's field definitions collection.
     /// </summary>
-    [Guid("66589BA0-8F68-11D0-AA69-00A0C9274B91"), TypeLibType((short) 2), ClassInterface((short) 0), ComImport]
+    [Guid("66589BA0-8F68-11D0-AA69-00A0C9274B91"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), ComImport]
     public class FieldDefinitionsClass : ICRFieldDefinitions, FieldDefinitions, IEnumerable
     {
         /// <summary>

@@ -7,7 +7,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for one formula field definition.
     /// </summary>
-    [ComImport, ClassInterface((short) 0), TypeLibType((short) 2), Guid("66589980-8F68-11D0-AA69-00A0C9274B91")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("66589980-8F68-11D0-AA69-00A0C9274B91")]
     public class FormulaFieldDefinitionClass : ICRFormulaFieldDefinition, FormulaFieldDefinition
     {
         /// <summary>

@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// <summary>
     /// COM class for the formula field definitions collection.
     /// </summary>
-    [ClassInterface((short) 0), TypeLibType((short) 2), Guid("66589A00-8F68-11D0-AA69-00A0C9274B91"), ComImport]
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("66589A00-8F68-11D0-AA69-00A0C9274B91"), ComImport]
     public class FormulaFieldDefinitionsClass : ICRFormulaFieldDefinitions, FormulaFieldDefinitions, IEnumerable
     {
         /// <summary>

@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// Dispatch-only interface to the engine's application object. Every call is late-bound through
     /// DispIds, so the DispId values must match the engine's type library.
     /// </summary>
-    [ComImport, Guid("66589881-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1010)]
+    [ComImport, Guid("66589881-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     public interface ICRApplication
     {
         /// <summary>
@@ -58,10 +58,10 @@ namespace CRPEAuto
         [PreserveSig, DispId(12), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         short GetVersion();
         /// <summary>
-        /// TypeLibFunc 0x40 marks this member as hidden in the type library. privateInfo is passed
+        /// TypeLibFuncFlags.FHidden marks this member as hidden in the type library. privateInfo is passed
         /// as a plain int.
         /// </summary>
-        [DispId(13), PreserveSig, TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(13), PreserveSig, TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void LogOnSQLServerWithPrivateInfo([MarshalAs(UnmanagedType.BStr)] string DllName, int privateInfo);
     }
 }

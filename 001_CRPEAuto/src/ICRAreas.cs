@@ -8,7 +8,7 @@ namespace CRPEAuto
     /// <summary>
     /// Dispatch-only interface for the report's areas, exposing only enumeration.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1010), Guid("665898D1-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), Guid("665898D1-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface ICRAreas : IEnumerable
     {
         /// <summary>

@@ -5,12 +5,12 @@ using System.Runtime.InteropServices;
 namespace CRPEAuto
 {
 	/// <summary>
-	/// Dispatch-only COM interface (InterfaceType 2), so every call is late-bound through IDispatch
+	/// Dispatch-only COM interface (InterfaceIsIDispatch), so every call is late-bound through IDispatch
 	/// by the DispId shown, not by vtable slot.
 	/// </summary>
 	[ComImport]
-	[InterfaceType(2)]
-	[TypeLibType(4112)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("66589B91-8F68-11D0-AA69-00A0C9274B91")]
 	public interface ICRCrossTabGroups : System.Collections.IEnumerable
 	{

@@ -8,8 +8,8 @@ namespace CRPEAuto
 	/// Dispatch-only collection exposing only enumeration; it has no Add or Delete here.
 	/// </summary>
 	[ComImport]
-	[InterfaceType(2)]
-	[TypeLibType(4112)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("66589C51-8F68-11D0-AA69-00A0C9274B91")]
 	public interface ICRDatabaseFieldDefinitions : System.Collections.IEnumerable
 	{

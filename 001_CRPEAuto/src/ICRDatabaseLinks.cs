@@ -8,8 +8,8 @@ namespace CRPEAuto
 	/// Dispatch-only collection of table links, late-bound by DispId.
 	/// </summary>
 	[ComImport]
-	[InterfaceType(2)]
-	[TypeLibType(4112)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("66589C31-8F68-11D0-AA69-00A0C9274B91")]
 	public interface ICRDatabaseLinks : System.Collections.IEnumerable
 	{

@@ -8,8 +8,8 @@ namespace CRPEAuto
 	/// Dispatch-only collection of report tables, reached by DispId.
 	/// </summary>
 	[ComImport]
-	[InterfaceType(2)]
-	[TypeLibType(4112)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("665899D1-8F68-11D0-AA69-00A0C9274B91")]
 	public interface ICRDatabaseTables : System.Collections.IEnumerable
 	{

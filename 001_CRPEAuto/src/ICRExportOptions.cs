@@ -7,8 +7,8 @@ namespace CRPEAuto
 	/// Dispatch-only interface; only the two methods are declared, at DispIds 29 and 30.
 	/// </summary>
 	[ComImport]
-	[InterfaceType(2)]
-	[TypeLibType(4112)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("66589A51-8F68-11D0-AA69-00A0C9274B91")]
 	public interface ICRExportOptions
 	{

@@ -7,8 +7,8 @@ namespace CRPEAuto
 	/// Dispatch-only interface holding the formula check call.
 	/// </summary>
 	[ComImport]
-	[InterfaceType(2)]
-	[TypeLibType(4112)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("66589981-8F68-11D0-AA69-00A0C9274B91")]
 	public interface ICRFormulaFieldDefinition
 	{

@@ -8,8 +8,8 @@ namespace CRPEAuto
 	/// ICRPageGenerator but use DispIds 6 and 7 instead of 20 and 21.
 	/// </summary>
 	[ComImport]
-	[InterfaceType(2)]
-	[TypeLibType(4112)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("66589C91-8F68-11D0-AA69-00A0C9274B91")]
 	public interface ICRPageEngine
 	{

@@ -8,7 +8,7 @@ namespace CRPEAuto{
 	/// <summary>
 	/// Collection of subreport links; Add and Delete change the links held by the engine.
 	/// </summary>
-	[Guid("66589BB1-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport, TypeLibType((short) 4112)]
+	[Guid("66589BB1-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	public interface ICRSubreportLinks : IEnumerable{
 		/// <summary>
 		/// Both fields go out as VARIANTs, so any object the marshaler can turn into a VARIANT is

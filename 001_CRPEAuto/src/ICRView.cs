@@ -7,7 +7,7 @@ namespace CRPEAuto{
 	/// Dispatch-only interface, so every call goes through IDispatch by DispId; the DispIds must
 	/// match the engine's type library or calls reach the wrong member.
 	/// </summary>
-	[Guid("665898A1-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport, TypeLibType((short) 4112)]
+	[Guid("665898A1-8F68-11D0-AA69-00A0C9274B91"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	public interface ICRView{
 		/// <summary>
 		/// PreserveSig with InternalCall means the runtime supplies the body; reordering members is

@@ -7,7 +7,7 @@ namespace CRPEAuto{
 	/// <summary>
 	/// Enumeration is the only member; foreach over this interface depends on DispId -4.
 	/// </summary>
-	[Guid("665898B1-8F68-11D0-AA69-00A0C9274B91"), ComImport, TypeLibType((short) 4112), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[Guid("665898B1-8F68-11D0-AA69-00A0C9274B91"), ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
 	public interface ICRViews : IEnumerable{
 		/// <summary>
 		/// The custom marshaler wraps the engine's IEnumVARIANT as a managed IEnumerator, which is

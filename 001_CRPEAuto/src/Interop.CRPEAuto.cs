@@ -322,7 +322,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("66589900-8F68-11D0-AA69-00A0C9274B91")]
 	public class SectionClass : ICRSection, Section
     {
@@ -448,7 +448,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("665898F0-8F68-11D0-AA69-00A0C9274B91")]
 	public class SectionsClass : ICRSections, Sections, System.Collections.IEnumerable
     {
@@ -487,7 +487,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("66589950-8F68-11D0-AA69-00A0C9274B91")]
 	public class SortFieldsClass : ICRSortFields, SortFields, System.Collections.IEnumerable
     {
@@ -526,7 +526,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("66589BB0-8F68-11D0-AA69-00A0C9274B91")]
 	public class SubreportLinksClass : ICRSubreportLinks, SubreportLinks, System.Collections.IEnumerable
     {
@@ -560,7 +560,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("66589B80-8F68-11D0-AA69-00A0C9274B91")]
 	public class SummaryFieldDefinitionsClass : ICRSummaryFieldDefinitions, SummaryFieldDefinitions, System.Collections.IEnumerable
     {
@@ -589,7 +589,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("66589BD0-8F68-11D0-AA69-00A0C9274B91")]
 	public class TabStopsClass : ICRTabStops, TabStops, System.Collections.IEnumerable
     {
@@ -623,7 +623,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("66589930-8F68-11D0-AA69-00A0C9274B91")]
 	public class TextObjectClass : ICRTextObject, TextObject
     {
@@ -652,7 +652,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("665898A0-8F68-11D0-AA69-00A0C9274B91")]
 	public class ViewClass : ICRView, View
     {
@@ -710,7 +710,7 @@ namespace CRPEAuto
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("665898B0-8F68-11D0-AA69-00A0C9274B91")]
 	public class ViewsClass : ICRViews, Views, System.Collections.IEnumerable
     {
@@ -730,7 +730,7 @@ namespace CRPEAuto
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("CRPEAuto._DWindowEvents\0\0")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("665898C0-8F68-11D0-AA69-00A0C9274B91")]
 	public class WindowClass : ICRWindow, Window, _DWindowEvents_Event
     {
@@ -767,7 +767,7 @@ namespace CRPEAuto
     ///Event interface CRPEAuto._DReportEvents
     ///</summary> 
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4112))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     [global::System.Runtime.InteropServices.GuidAttribute("66589893-8F68-11D0-AA69-00A0C9274B91")]
     public interface _DReportEvents
@@ -936,7 +936,7 @@ namespace CRPEAuto
   /// <summary>
   /// .NET view of the report's _DReportEvents source interface.
   /// </summary>
-  [ComVisible(false), TypeLibType((short)16)]
+  [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
   public interface _DReportEvents_Event
   {
     event _DReportEvents_StartEventHandler Start;
@@ -948,7 +948,7 @@ namespace CRPEAuto
   /// <summary>
   /// .NET view of the preview window's _DWindowEvents source interface.
   /// </summary>
-  [ComVisible(false), TypeLibType((short)16)]
+  [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
   public interface _DWindowEvents_Event
   {
     event _DWindowEvents_ClosePrintWindowEventHandler ClosePrintWindow;
