@@ -826,25 +826,25 @@ namespace CRPEAuto
     }
 
     /// <summary>
-    ///Delegate for event CRPEAuto.DReportEvents::Start
+    ///Delegate for event CRPEAuto._DReportEvents::Start
     ///</summary> 
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _DReportEvents_StartEventHandler(CRPEAuto.CRPrintingDestination Destination, ref bool useDefault);
     
     /// <summary>
-    ///Delegate for event CRPEAuto.DReportEvents::Stop
+    ///Delegate for event CRPEAuto._DReportEvents::Stop
     ///</summary> 
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _DReportEvents_StopEventHandler(CRPEAuto.CRPrintingDestination Destination, CRPEAuto.CRPrintingProgress Status);
     
     /// <summary>
-    ///Delegate for event CRPEAuto.DReportEvents::ReadingRecords
+    ///Delegate for event CRPEAuto._DReportEvents::ReadingRecords
     ///</summary> 
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _DReportEvents_ReadingRecordsEventHandler(int RecordsRead, int RecordsSelected, bool Cancelled, bool Done, [global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object ReportName);
     
     /// <summary>
-    ///Delegate for event CRPEAuto.DReportEvents::FieldMapping
+    ///Delegate for event CRPEAuto._DReportEvents::FieldMapping
     ///</summary> 
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _DReportEvents_FieldMappingEventHandler([global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Struct)] ref object reportFieldArray, [global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object databaseFieldArray, ref bool useDefault);
