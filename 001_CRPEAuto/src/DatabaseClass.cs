@@ -5,7 +5,7 @@ namespace CRPEAuto
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// COM class for a report's database. It exposes only driver conversion and verification here.
+    /// COM class for a report's database. It exposes driver conversion, verification and its tables here.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("66589940-8F68-11D0-AA69-00A0C9274B91")]
     public class DatabaseClass : ICRDatabase, Database

@@ -19,7 +19,7 @@ namespace CRPEAuto
         [DispId(5), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig]
         public virtual extern object Add([MarshalAs(UnmanagedType.BStr)] string FormulaFieldName, [MarshalAs(UnmanagedType.BStr)] string Text);
         /// <summary>
-        /// Unlike the other collections here, Index is a VARIANT, so the caller's value is passed
+        /// Unlike most other collections here, Index is a VARIANT, so the caller's value is passed
         /// to the engine unchanged.
         /// </summary>
         [PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(6)]

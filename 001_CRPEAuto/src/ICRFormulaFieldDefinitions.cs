@@ -22,7 +22,7 @@ namespace CRPEAuto
 		object Add([MarshalAs(UnmanagedType.BStr)] string FormulaFieldName, [MarshalAs(UnmanagedType.BStr)] string Text);
 
 		/// <summary>
-		/// Unlike the other collections, Index here is a VARIANT rather than an int, so it is not
+		/// Unlike most other collections, Index here is a VARIANT rather than an int, so it is not
 		/// limited to a numeric position.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

@@ -463,7 +463,7 @@ namespace CRPEAuto
             [global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
 
         /// <summary>
-        /// Index is a VARIANT here, unlike the int Index used by the Delete methods on the other
+        /// Index is a VARIANT here, unlike the int Index used by the Delete methods on most other
         /// collections, so the types the two accept differ.
         /// </summary>
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -798,8 +798,8 @@ namespace CRPEAuto
         /// <summary>
         /// Reports record-reading progress while the engine pulls data. RecordsRead and
         /// RecordsSelected are 32-bit signed counts, so a count above 2147483647 cannot be
-        /// represented. Cancelled and Done are plain bools, which the default marshalling passes as
-        /// 4-byte Win32 BOOL values. ReportName crosses as a VARIANT, so a handler should not
+        /// represented. Cancelled and Done are plain bools, which COM interop passes as
+        /// VARIANT_BOOL values. ReportName crosses as a VARIANT, so a handler should not
         /// assume it is always a string.
         /// </summary>
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
