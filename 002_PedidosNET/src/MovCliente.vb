@@ -1,6 +1,6 @@
 ''' <summary>
-''' Each Nv_id and NroVen field has a counterpart ending in New; all start at 0, so 0 cannot be told
-''' apart from unset.
+''' Nv_id, NroVenGer, NroVenDis and NroVenLid each have a counterpart ending in New; all start at 0,
+''' so 0 cannot be told apart from unset.
 ''' </summary>
 Public Class MovCliente
     Public Property Mov_id As Long = 0

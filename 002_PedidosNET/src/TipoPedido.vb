@@ -21,8 +21,8 @@ Public Class TipoPedido
         End Set
     End Property
     ''' <summary>
-    ''' Declaring a field after the property that uses it is valid, because member order does not
-    ''' affect initialization.
+    ''' Declaring a field after the property that uses it is valid, because a member can be used
+    ''' anywhere in its class.
     ''' </summary>
     Private _Tp_Promo As Integer = 0
 

@@ -145,7 +145,7 @@ Public Class dtCliente
                 Sql &= vbCrLf
                 If _Cliente.Vnd_FecIngr <> "" Then
                     If ModoConexion = 1 Then
-                        Sql &= ",DateValue('" & EscaparSql(_Cliente.Vnd_FecIngr) & "')" 'MSSQL
+                        Sql &= ",DateValue('" & EscaparSql(_Cliente.Vnd_FecIngr) & "')" 'ACCESS
                     Else
                         Sql &= ",STR_TO_DATE('" & EscaparSql(_Cliente.Vnd_FecIngr) & "','%d/%m/%Y')" 'MySql
                     End If
@@ -167,7 +167,7 @@ Public Class dtCliente
                 Sql &= vbCrLf
                 If _Cliente.Vnd_FecNac <> "" Then
                     If ModoConexion = 1 Then
-                        Sql &= ",DateValue('" & EscaparSql(_Cliente.Vnd_FecNac) & "')" 'MSSQL
+                        Sql &= ",DateValue('" & EscaparSql(_Cliente.Vnd_FecNac) & "')" 'ACCESS
                     Else
                         Sql &= ",STR_TO_DATE('" & EscaparSql(_Cliente.Vnd_FecNac) & "','%d/%m/%Y')" 'MySql
                     End If
@@ -216,7 +216,7 @@ Public Class dtCliente
                 Sql &= vbCrLf
                 If _Cliente.Vnd_FecIngr <> "" Then
                     If ModoConexion = 1 Then
-                        Sql &= ",Vnd_FecIngr = DateValue('" & EscaparSql(_Cliente.Vnd_FecIngr) & "')" 'MSSQL
+                        Sql &= ",Vnd_FecIngr = DateValue('" & EscaparSql(_Cliente.Vnd_FecIngr) & "')" 'ACCESS
                     Else
                         Sql &= ",Vnd_FecIngr = STR_TO_DATE('" & EscaparSql(_Cliente.Vnd_FecIngr) & "','%d/%m/%Y')" 'MySql
                     End If
@@ -300,7 +300,7 @@ Public Class dtCliente
             Select Case CliActual.Nv_id
                 Case Niveles.NvGerencia
                     Sql &= " Where NroVenGer = " & CliActual.Vnd_NroVen
-                    Sql &= " And Nv_id <= 2 " 'Distribuidor o Lider
+                    Sql &= " And Nv_id <= 2 " 'Gerente o Distribuidor
                 Case Niveles.NvDistribuidor
                     Sql &= " Where NroVenDis = " & CliActual.Vnd_NroVen
                     Sql &= " And Nv_id = 2 "

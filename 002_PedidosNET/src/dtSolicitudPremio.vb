@@ -7,7 +7,7 @@ Public Class dtSolicitudPremio
     Private ReadOnly CamposNivel() As String = {"", "NroVenGer", "NroVenDis", "NroVenLid"}
 
     ''' <summary>
-    ''' Opens the rows of Sql and adds one SolicitudPremio per row to Lista.
+    ''' Opens the rows of Cmd and adds one SolicitudPremio per row to Lista.
     ''' </summary>
     Private Function CargarLista(ByVal Cmd As ADODB.Command, ByRef Lista As List(Of SolicitudPremio), ByRef MsgRet As String) As Boolean
         Dim R As New ADODB.Recordset
